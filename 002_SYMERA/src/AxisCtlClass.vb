@@ -442,7 +442,7 @@ Friend Class AxisCtlClass
             GoTo 10
         End If
         'タイムアウト開始時刻の設定
-        StartTime = Timer
+        StartTime = VB.Timer
         ' Timer restarts at midnight, so the start day is kept as well. This lets Check_Timer
         ' measure a wait that spans midnight.
         StartDay = Today 'オーバーナイト対応　―　2002/03/01
@@ -637,7 +637,7 @@ Err_: 'エラー処理
         End If
 
         'タイムアウト開始時刻の設定
-        StartTime = Timer
+        StartTime = VB.Timer
         StartDay = Today 'オーバーナイト対応　―　2002/03/01
 
         Do

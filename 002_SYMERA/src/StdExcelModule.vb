@@ -1305,7 +1305,7 @@ errRetry:
                     Dim StartTime As Single
                     Dim baseTime As Object
                     'StopTimeより短かい時間をTimerを使って細かく指定する
-                    StartTime = CSng(Timer())
+                    StartTime = CSng(VB.Timer())
                     ' Timer() counts seconds since midnight, so the date is captured with it for
                     ' Check_Timer.
                     baseTime = Today()
@@ -1873,7 +1873,7 @@ errExit:
                     TimerSEC = EnvKeisoku.Read_Wait(EnvNum)
                     ' This read wait does not check StopMeasFlg, so Stop takes effect only after
                     ' Read_Wait seconds have passed.
-                    TimerSTR = CSng(Timer())
+                    TimerSTR = CSng(VB.Timer())
                     NowTmrVal = Today()
                     While True
                         System.Windows.Forms.Application.DoEvents()
@@ -1906,7 +1906,7 @@ errExit:
                 If TimeOutFlg = False And EnvKeisoku.Retry_Interval(EnvNum) > 0 And EnvKeisoku.Retry_Num(EnvNum) > 0 Then
                     'リトライ間隔を待機
                     TimerSEC = EnvKeisoku.Retry_Interval(EnvNum)
-                    TimerSTR = CSng(Timer())
+                    TimerSTR = CSng(VB.Timer())
                     NowTmrVal = Today()
                     While True
                         System.Windows.Forms.Application.DoEvents()
@@ -2027,7 +2027,7 @@ errExit:
         StopTime = CSng(EnvSeigyo.Wait_Time(EnvNum) * 0.1)
 
         If StopTime = 0 Then Exit Function
-        StartTime = CSng(Timer())
+        StartTime = CSng(VB.Timer())
         NowTmrVal = Today()
         While True
             System.Windows.Forms.Application.DoEvents()

@@ -1,0 +1,47 @@
+' Runs test bodies on an STA thread, and answers modal dialogs and message boxes from the test.
+Imports System.Reflection
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public Module Ui
+    ' Runs Body on its own STA thread and rethrows what it threw.
+    Public Sub RunSta(ByVal Body As Action)
+        Dim err As Exception = Nothing
+        Dim t As New Thread(Sub()
+                                Try
+                                    Body()
+                                Catch ex As Exception
+                                    err = ex
+                                End Try
+                            End Sub)
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        If Not t.Join(120000) Then Throw New TimeoutException("UI test hung")
+        If err IsNot Nothing Then Throw New Exception(err.Message, err)
+    End Sub
+
+    ' When a form of type T opens (for example inside ShowDialog), Answer is called on it once.
+    Public Sub OnOpen(Of T As Form)(ByVal Answer As Action(Of T))
+        Dim tm As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler tm.Tick, Sub()
+                                For Each f As Form In Application.OpenForms
+                                    If TypeOf f Is T AndAlso f.Visible Then
+                                        tm.Stop()
+                                        Answer(DirectCast(f, T))
+                                        Exit Sub
+                                    End If
+                                Next
+                            End Sub
+        tm.Start()
+    End Sub
+
+    Public Function Field(ByVal Obj As Object, ByVal Name As String) As Object
+        Return Obj.GetType().GetField(Name, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).GetValue(Obj)
+    End Function
+
+    Public Sub Click(ByVal Btn As Button)
+        Btn.PerformClick()
+        Application.DoEvents()
+    End Sub
+End Module
