@@ -8,7 +8,7 @@ Namespace sigma_usb32lib
         Public Delimiter As String = vbCrLf
         Public IO_Read_Stop As Boolean
         Public IO_Read_DoEvents As Boolean
-        Private Connected As Boolean
+        Private Shared Connected As Boolean
         Private OpenFlg As Boolean
         Private Reply As String
 

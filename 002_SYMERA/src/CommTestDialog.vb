@@ -234,6 +234,18 @@ Friend Class CommTestDialog
 
     End Property
 
+    ''' <summary>
+    ''' Same as Mode_Enable: DeviceSetDialog sets which check modes 0 to 3 the device allows.
+    ''' </summary>
+    Public Property IFstatus(ByVal ModeNo As Short) As Boolean
+        Get
+            IFstatus = Mode_Enable(ModeNo)
+        End Get
+        Set(ByVal value As Boolean)
+            Mode_Enable(ModeNo) = value
+        End Set
+    End Property
+
     Private Sub TestButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles TestButton.Click
         Dim CommObj As Object
         Dim HardTestFlg As Boolean

@@ -120,6 +120,67 @@ Option Explicit On
     ' mod <<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<<
 
     Dim d_Connect(4) As Boolean
+
+    ''' <summary>
+    ''' The axis is used: another name for Connect, as SetInputCSG, 102, 2XX, MS and PAT write it.
+    ''' </summary>
+    Public Property Enable(ByVal Axis As Short) As Boolean
+        Get
+            Enable = d_Connect(Axis)
+        End Get
+        Set(ByVal Value As Boolean)
+            d_Connect(Axis) = Value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' The axis is used: another name for Connect, as SetInputOMEC and SetInputPKA use it.
+    ''' </summary>
+    Public Property UseAxis(ByVal Axis As Short) As Boolean
+        Get
+            UseAxis = d_Connect(Axis)
+        End Get
+        Set(ByVal Value As Boolean)
+            d_Connect(Axis) = Value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' The axis is used: another name for Connect, as SetInputMINI writes it.
+    ''' </summary>
+    Public Property Used(ByVal Axis As Short) As Boolean
+        Get
+            Used = d_Connect(Axis)
+        End Get
+        Set(ByVal Value As Boolean)
+            d_Connect(Axis) = Value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' The axis is used: another name for Connect, as DispFGrid2XX, MS, OMEC and PKA read it.
+    ''' </summary>
+    Public Property Exist(ByVal Axis As Short) As Boolean
+        Get
+            Exist = d_Connect(Axis)
+        End Get
+        Set(ByVal Value As Boolean)
+            d_Connect(Axis) = Value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' The axis is used: another name for Connect, as DispFGridMINI, CSG and 102 read it.
+    ''' </summary>
+    Public Property Use(ByVal Axis As Short) As Boolean
+        Get
+            Use = d_Connect(Axis)
+        End Get
+        Set(ByVal Value As Boolean)
+            d_Connect(Axis) = Value
+        End Set
+    End Property
+
     ''' <summary>
     ''' Each per-axis array has an upper bound of 4, giving five slots, 0 through 4, one more than
     ''' AXIS_MAX.

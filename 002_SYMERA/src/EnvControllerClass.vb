@@ -130,6 +130,40 @@ Friend Class EnvControllerClass
         End Set
     End Property
 
+    ''' <summary>
+    ''' Same flag as Enable. DeviceSetDialog sets it after Set_Data, which frees the slot.
+    ''' </summary>
+    Property ChngFlag(ByVal Num As Short) As Boolean
+        Get
+            ChngFlag = Me.Enable(Num)
+        End Get
+        Set(ByVal Value As Boolean)
+            Me.Enable(Num) = Value
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Same flag as Enable: read when the settings file is written (Env_Flg), set when it is read
+    ''' (Env_Useflag).
+    ''' </summary>
+    Property Env_Flg(ByVal Num As Short) As Boolean
+        Get
+            Env_Flg = Me.Enable(Num)
+        End Get
+        Set(ByVal Value As Boolean)
+            Me.Enable(Num) = Value
+        End Set
+    End Property
+
+    Property Env_Useflag(ByVal Num As Short) As Boolean
+        Get
+            Env_Useflag = Me.Enable(Num)
+        End Get
+        Set(ByVal Value As Boolean)
+            Me.Enable(Num) = Value
+        End Set
+    End Property
+
     Property ControllerType(ByVal Num As Short) As Short
         Get
             ControllerType = Controller_Data(Num).d_ControllerType

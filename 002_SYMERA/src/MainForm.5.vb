@@ -369,6 +369,8 @@ Partial Friend Class MainForm
                     ' 機器判定
                     For AxisNo As Short = GP20_AxisIch To GP20_AxisAzimuth
                         Select Case .Dev_IF(DevListNo)
+                            Case COM
+                                MarkCtl(.Dev_Env(DevListNo), AxisNo).IOobj = RSobj(.Dev_No(DevListNo))
                             Case GP_IB
                                 ' Dev_No is an index into GPobj for GPIB and into USBobj for USB.
                                 ' The same number refers to different objects in the two arrays.

@@ -156,7 +156,7 @@ Partial Friend Class MainForm
                 AxisCtl.ListNum = DevNo
                 AxisCtl.Show()
             Else
-                My.Forms.GraphicAxisCtlForm.ListNum = SelItem
+                My.Forms.GraphicAxisCtlForm.ListNum = DevNo
                 My.Forms.GraphicAxisCtlForm.Show()
             End If
         End If
