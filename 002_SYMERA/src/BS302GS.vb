@@ -10,7 +10,7 @@ Friend Class BS302GS
     ''' Every axis range check in this class uses this value, so 1 and 2 are the only single-axis
     ''' numbers accepted.
     ''' </summary>
-    Private Const MaxAxis As Short = 2
+    Protected MaxAxis As Short = 2
     ''' <summary>
     ''' These values equal the Mark_Type codes 62 to 65, which AxisCtlForm.SetmFRValue handles in
     ''' its 62 to 69 branch.
@@ -321,7 +321,7 @@ Friend Class BS302GS
     ''' <summary>
     ''' Status checking goes through inGet_BioStage_Status with this class's axis count of 2.
     ''' </summary>
-    Public Function Get_Stage_Status(ByVal Qstatus As String, ByVal ACKNumber As Short) As String
+    Public Function Get_Stage_Status(ByVal Qstatus As String, ByVal ACKNumber As Short, Optional ByVal Mode As Boolean = False) As String
         ''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''''
         ' 機能說明 ： 応答要求信号(STATUS Q応答)
         '            応答エリアのチェック

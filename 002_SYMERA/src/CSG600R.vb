@@ -387,7 +387,7 @@ Friend Class CSG600R
 	'*** 駆動状態取得 ***
 	'*****************
     '   -------- Get_Stage_Status　戻り値 --------
-    Public Function Get_Stage_Status(ByVal Qstatus As String, ByVal ACKNumber As Short) As String
+    Public Function Get_Stage_Status(ByVal Qstatus As String, ByVal ACKNumber As Short, Optional ByVal Mode As Boolean = False) As String
         Get_Stage_Status = inGet_Stage_Status(Qstatus, 2, ACKNumber)
 	End Function
 	

@@ -4,7 +4,7 @@ Imports System.Math
 ''' MaxAxis, so callers must treat an empty result as rejected.
 ''' </summary>
 Class Mark102
-    Const MaxAxis As Short = 2                    '最大軸数
+    Protected MaxAxis As Short = 2                    '最大軸数
 
     '●プロパティ変数宣言
     Private MarkKind As Short
@@ -197,7 +197,7 @@ Class Mark102
         Get_Coordinate_Value = inGet_Coordinate_Value(Qstatus, MaxAxis, Axis)
     End Function
 
-    Public Function Get_Stage_Status(ByVal Qstatus As String, ByVal ACKNumber As Short) As String
+    Public Function Get_Stage_Status(ByVal Qstatus As String, ByVal ACKNumber As Short, Optional ByVal Mode As Boolean = False) As String
         Get_Stage_Status = inGet_Stage_Status(Qstatus, MaxAxis, ACKNumber)
     End Function
 

@@ -2496,4 +2496,251 @@ errExit:
         End If
     End Function
 
+    '**********************************************************
+    'Excelアプリケーションの生成・解放と結果ブックへの書込み
+    '**********************************************************
+    ''' <summary>
+    ''' WindowState of Excel before ExcelSizeBefore minimized it, restored by ExcelSizeAfter.
+    ''' </summary>
+    Private ExcelWindowStateBefore As Integer
+
+    ''' <summary>
+    ''' Creates the Excel application in xlApp when there is none. ExlCreated records that this
+    ''' program created it, so ReadyFGridTEnd may quit it.
+    ''' </summary>
+    Public Sub Exl_ObjectCheck()
+        If xlApp Is Nothing Then
+            xlApp = CreateObject("Excel.Application")
+            ExlCreated = True
+        End If
+    End Sub
+    ''' <summary>
+    ''' Returns 1 when the book of FileName is open in xlApp, 0 when it is not open but the file
+    ''' exists, and 2 when the file is gone. BookName gets the book name, the file name without
+    ''' its folder, as Excel names the book.
+    ''' </summary>
+    Public Function Exl_CheckOpenBook(ByRef FileName As String, ByRef BookName As String) As Short
+        Dim 対象 As Object
+        On Error GoTo errExit
+        BookName = Mid(FileName, System.Math.Max(InStrRev(FileName, "\"), InStrRev(FileName, "/")) + 1)
+        For Each 対象 In xlApp.workbooks
+            If UCase(対象.Name) = UCase(BookName) Then
+                BookName = 対象.Name
+                Exl_CheckOpenBook = 1
+                Exit Function
+            End If
+        Next 対象
+        If Dir(FileName) = "" Then
+            Exl_CheckOpenBook = 2
+        Else
+            Exl_CheckOpenBook = 0
+        End If
+        Exit Function
+errExit:
+        Exl_CheckOpenBook = 2
+    End Function
+    Public Sub Exl_Error(ByRef Msg As String)
+        MsgBox(Msg, MsgBoxStyle.Critical, My.Application.Info.Title)
+    End Sub
+    ''' <summary>
+    ''' Releases xlApp. Excel itself keeps running unless Exl_Quit or Quit was called before.
+    ''' </summary>
+    Public Sub Exl_ObjNothing()
+        xlApp = Nothing
+        ExlCreated = False
+    End Sub
+    Public Sub Exl_Quit()
+        On Error Resume Next
+        xlApp.Quit()
+    End Sub
+    ''' <summary>
+    ''' True when an Excel application can be created. The test instance is quit again.
+    ''' </summary>
+    Public Function ExcelCheck() As Boolean
+        Dim xlTest As Object
+        On Error GoTo errExit
+        xlTest = CreateObject("Excel.Application")
+        xlTest.Quit()
+        ExcelCheck = True
+        Exit Function
+errExit:
+        ExcelCheck = False
+    End Function
+    ''' <summary>
+    ''' Opens the result book ExcelFileName, or adds a new book for the new-book marker, and sets
+    ''' DispBookName. Each of the DispSheetCnt result sheets gets the header row: FixedColT(1 to
+    ''' FixedColTCnt), then one column per meter field (ResultTCnt in all). A new book's first sheet
+    ''' takes the first results; other result sheets are added after the last sheet, so the sheet
+    ''' numbers of an instruction book that is also the result book stay as they were.
+    ''' </summary>
+    Public Function ReadyExcelFile() As Boolean
+        Dim SheetNo, ColN, MTNo, DivNo As Short
+        Dim NewBook As Boolean
+        On Error GoTo errExit
+        ReadyExcelFile = True
+
+        NewBook = (ExcelFileName = "新規ﾌﾞｯｸ" Or ExcelFileName = "New book")
+        If NewBook Then
+            DispBookName = xlApp.workbooks.Add().Name
+        Else
+            Select Case Exl_CheckOpenBook(ExcelFileName, DispBookName)
+                Case 0
+                    xlApp.workbooks.Open(filename:=ExcelFileName)
+                Case 2
+                    If Langage Then
+                        Exl_Error("ファイルが見つかりません" & vbCrLf & "(" & ExcelFileName & ")")
+                    Else
+                        Exl_Error(My.Resources.str1079 & vbCrLf & "(" & ExcelFileName & ")")
+                    End If
+                    DispBookName = ""
+                    ReadyExcelFile = False
+                    Exit Function
+            End Select
+        End If
+
+        With xlApp.workbooks(DispBookName)
+            For SheetNo = 0 To DispSheetCnt - 1
+                If NewBook And SheetNo = 0 Then
+                    DispSheetNoT(SheetNo) = 1
+                Else
+                    .worksheets.Add(After:=.worksheets(.worksheets.Count))
+                    DispSheetNoT(SheetNo) = .worksheets.Count
+                End If
+                With .worksheets(DispSheetNoT(SheetNo))
+                    For ColN = 1 To FixedColTCnt
+                        .Cells(1, ColN).value = FixedColT(ColN)
+                    Next
+                    ColN = FixedColTCnt
+                    If ResultTCnt > 0 Then
+                        For MTNo = 0 To Plan.MTsCount - 1
+                            For DivNo = 1 To System.Math.Max(EnvKeisoku.Data_Div(Plan.MT(MTNo).EnvIx), CShort(1))
+                                ColN += 1
+                                .Cells(1, ColN).value = DeviceList.Dev_Name(Plan.MT(MTNo).DevIx) & ":Data" & DivNo
+                            Next
+                        Next
+                    End If
+                    For ColN = 1 To FixedColTCnt + ResultTCnt
+                        .Cells(1, ColN).Interior.ColorIndex = 40
+                        .Cells(1, ColN).BorderAround(, , , RGB(0, 0, 0))
+                    Next
+                End With
+            Next
+        End With
+        Exit Function
+errExit:
+        If Langage Then
+            Exl_Error("測定データの出力先ファイルの準備でエラーが発生しました。" & vbCrLf & vbCrLf _
+            & "(ReadyExcelFile " & Err.Number & " " & Err.Description & ")")
+        Else
+            Exl_Error(My.Resources.str1090 & vbCrLf & vbCrLf _
+            & "(ReadyExcelFile " & Err.Number & " " & Err.Description & ")")
+        End If
+        ReadyExcelFile = False
+    End Function
+    ''' <summary>
+    ''' Writes one result row into result sheet DispSheetNoT(Sheet): Inst() from column 1, and,
+    ''' when Flag is set, Result() in the columns after it.
+    ''' </summary>
+    Public Function DispResultInExcel(ByVal Sheet As Short, ByVal Row As Integer, ByRef Inst() As String, ByRef Result() As String, ByVal Flag As Boolean) As Boolean
+        Dim ColN As Short
+        On Error GoTo errExit
+        With xlApp.workbooks(DispBookName).worksheets(DispSheetNoT(Sheet))
+            For ColN = 0 To UBound(Inst)
+                .Cells(Row, ColN + 1).value = Inst(ColN)
+            Next
+            If Flag Then
+                For ColN = 0 To UBound(Result)
+                    .Cells(Row, UBound(Inst) + ColN + 2).value = Result(ColN)
+                Next
+            End If
+        End With
+        DispResultInExcel = True
+        Exit Function
+errExit:
+        DispResultInExcel = False
+    End Function
+    ''' <summary>
+    ''' Fills the "Title" sheet of the result book, added after the last sheet when the book has
+    ''' none: version, date, settings file, Comment, and start time, stop time and duration in rows
+    ''' 6 to 8. Row 5 is left for the instruction file name, which AfterMeasMain writes.
+    ''' </summary>
+    Public Sub DispTitleInExcel()
+        Dim TitleSheet As Object = Nothing
+        Dim ws As Object
+        If DispBookName = "" Then Exit Sub
+        With xlApp.workbooks(DispBookName)
+            For Each ws In .worksheets
+                If ws.Name = "Title" Then TitleSheet = ws
+            Next ws
+            If TitleSheet Is Nothing Then
+                TitleSheet = .worksheets.Add(After:=.worksheets(.worksheets.Count))
+                TitleSheet.Name = "Title"
+            End If
+        End With
+        With TitleSheet
+            .Cells(1, 1).value = "[Version]"
+            .Cells(1, 2).value = My.Application.Info.Title & " " & My.Application.Info.Version.Major & "." _
+                                 & My.Application.Info.Version.Minor & "." & My.Application.Info.Version.Revision
+            If Langage Then
+                .Cells(2, 1).value = "測定日"
+                .Cells(3, 1).value = "設定ファイル名"
+                .Cells(4, 1).value = "コメント"
+                .Cells(6, 1).value = "測定開始時刻"
+                .Cells(7, 1).value = "測定終了時刻"
+                .Cells(8, 1).value = "測定時間"
+            Else
+                .Cells(2, 1).value = My.Resources.str1075
+                .Cells(3, 1).value = My.Resources.str1091
+                .Cells(4, 1).value = My.Resources.str510
+                .Cells(6, 1).value = My.Resources.str1076
+                .Cells(7, 1).value = My.Resources.str1077
+                .Cells(8, 1).value = My.Resources.str1078
+            End If
+            .Cells(2, 2).value = CStr(MeasStartTime)
+            If EMSFile = "" Then
+                .Cells(3, 2).value = ""
+            Else
+                .Cells(3, 2).value = EMSCurPath
+            End If
+            .Cells(4, 2).value = Comment
+            .Cells(6, 2).value = Format(MeasStartTime, "HH:mm:ss")
+            .Cells(7, 2).value = Format(MeasStopTime, "HH:mm:ss")
+            .Cells(8, 2).value = MeasDiffTime.ToString
+        End With
+    End Sub
+    ''' <summary>
+    ''' ExcelDisplayMode 0 scrolls the result window to Row. Modes 1 and 2 do not scroll.
+    ''' </summary>
+    Public Sub ExcelScroll(ByVal Row As Integer)
+        On Error Resume Next
+        If ExcelDisplayMode = 0 And DispBookName <> "" Then
+            xlApp.windows(DispBookName).ScrollRow = Row
+        End If
+    End Sub
+    ''' <summary>
+    ''' ExcelDisplayMode 2 minimizes Excel while the measurement runs.
+    ''' </summary>
+    Public Sub ExcelSizeBefore()
+        On Error Resume Next
+        If ExcelDisplayMode = 2 Then
+            ExcelWindowStateBefore = xlApp.WindowState
+            xlApp.WindowState = xlMinimized
+        End If
+    End Sub
+    ''' <summary>
+    ''' Restores the Excel window minimized by ExcelSizeBefore, and fits the column widths of the
+    ''' result sheets to their contents.
+    ''' </summary>
+    Public Sub ExcelSizeAfter()
+        Dim SheetNo As Short
+        On Error Resume Next
+        If ExcelDisplayMode = 2 Then
+            xlApp.WindowState = ExcelWindowStateBefore
+        End If
+        If DispBookName = "" Then Exit Sub
+        For SheetNo = 0 To DispSheetCnt - 1
+            xlApp.workbooks(DispBookName).worksheets(DispSheetNoT(SheetNo)).Columns.AutoFit()
+        Next
+    End Sub
+
 End Module
