@@ -27,6 +27,7 @@ Friend Module Sym
         Dim f As MainForm = Main
         RemoveHandler f.Load, DirectCast([Delegate].CreateDelegate(GetType(EventHandler), f, "MainForm_Load"), EventHandler)
         Langage = Japanese
+        ProtectFlg = True
         If Not Japanese Then CallOn(f, "Set_Langage")
         SetField(f, "_tabPageManager", New TabPageManager(f.SSTab1))
         f.StartMes.Visible = False
