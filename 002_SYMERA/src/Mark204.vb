@@ -3,9 +3,9 @@ Option Explicit On
 ''' <summary>
 ''' Command builder for the four-axis MARK-204 controllers (MARK-204, -204AM, -204MS, -204AMMS).
 ''' They speak the Mark102 command set ("G:", one-axis "D:1S..F..R.."), so only what differs is
-''' here: MaxAxis is 4, the all-axis (W) moves list one value per axis, moves take fractional
-''' pulses (the MS types), and there are absolute moves, I/O output and a trigger output. The other
-''' SHOT controllers (Mark202, SHOT302GS, SHOT304GS, PAT001, GIP101, PKAID02, Mark503) build on
+''' here: MaxAxis is 4, the all-axis (W) commands name every axis, moves take fractional pulses
+''' (the MS types), and there are absolute moves, I/O output and a trigger output. The other SHOT
+''' controllers (Mark202, SHOT302GS, SHOT304GS, PAT001, GIP101, PKAID02, Mark503) build on
 ''' this class and change MaxAxis.
 ''' </summary>
 Friend Class Mark204
@@ -36,6 +36,25 @@ Friend Class Mark204
             Kind = Value
         End Set
     End Property
+
+    '原点出し: axis 0 gives one direction per axis, "H:W--" on two axes.
+    Public Shadows Function ReturnOrigin(ByRef Axis As Short, Optional ByRef Dir_Renamed As Boolean = True) As String
+        If Axis = 0 Then
+            ReturnOrigin = "H:W" & StrDup(CInt(MaxAxis), GetAxisDir2(Dir_Renamed))
+        Else
+            ReturnOrigin = MyBase.ReturnOrigin(Axis, Dir_Renamed)
+        End If
+    End Function
+
+    '停止: the wait loops stop the levelling stages and the FENDETRO-ID-02 with this, so the
+    'all-axis object (Axis 0) gets "L:W".
+    Public Shadows Function StopStage(ByRef Axis As Short) As String
+        If Axis = 0 Then
+            StopStage = "L:W"
+        Else
+            StopStage = MyBase.StopStage(Axis)
+        End If
+    End Function
 
     '相対移動
     Public Shadows Function MoveRelativity(ByRef Axis As Short, ByRef Value1 As Double, Optional ByRef Value2 As Double = 0, Optional ByRef Value3 As Double = 0, Optional ByRef Value4 As Double = 0) As String

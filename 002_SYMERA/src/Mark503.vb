@@ -33,16 +33,6 @@ Friend Class Mark503
         End If
     End Function
 
-    ' 停止: the wait loops stop a levelling stage with this, so the all-axis object (Axis 0) gets
-    ' "L:W".
-    Public Shadows Function StopStage(ByRef Axis As Short) As String
-        If Axis = 0 Then
-            StopStage = "L:W"
-        Else
-            StopStage = MyBase.StopStage(Axis)
-        End If
-    End Function
-
     ' 印加電圧の読込み: the reply is the voltage alone, as "75.250".
     Public Shadows Function Volt(ByRef Axis As Short) As String
         If Axis >= 1 And Axis <= MaxAxis Then
