@@ -2,8 +2,9 @@
 ' CreateObject("Excel.Application"). There is no Excel and no COM here: the ProgId attribute lets
 ' CreateObject make this class, and the books are real .xlsx files read and written with ClosedXML
 ' (.xls cannot be read). There is no window: Visible, WindowState and ScrollRow are only kept.
-' Only the members SYMERA calls. As in Excel, a number typed as text is stored as a number, and
-' Close() without SaveChanges asks about unsaved changes while DisplayAlerts is on.
+' Only the members SYMERA calls. As in Excel, a number typed as text is stored as a number, a book
+' is written only when it has changes, and Close() without SaveChanges asks about them while
+' DisplayAlerts is on.
 ' A book never saved goes to DefaultFilePath (the program's folder) as <Name>.xlsx. Books that are
 ' still open and unsaved when the program ends, because it left Excel open to the user, are saved
 ' then, as the user would have done.
@@ -133,8 +134,8 @@ Namespace Excel
         Friend ReadOnly Book As XLWorkbook
         Friend ReadOnly Window As Window
         Public Name As String
-        Public FullName As String
-        Public Saved As Boolean = True
+        Friend FullName As String
+        Friend Saved As Boolean = True
         Public ReadOnly Worksheets As Sheets
 
         Friend Sub New(ByVal App As Application, ByVal Book As XLWorkbook, ByVal FullName As String)
@@ -170,7 +171,7 @@ Namespace Excel
                             Return False
                     End Select
                 End If
-            ElseIf CBool(SaveChanges) Then
+            ElseIf CBool(SaveChanges) AndAlso Not Saved Then
                 Save()
             End If
             App.Workbooks.List.Remove(Me)
@@ -189,10 +190,8 @@ Namespace Excel
                     FullName = System.IO.Path.Combine(App.DefaultFilePath, Name & " (" & Number & ").xlsx")
                 End While
                 Name = FileNameOf(FullName)
-                Book.SaveAs(FullName)
-            Else
-                Book.SaveAs(FullName)
             End If
+            Book.SaveAs(FullName)
             Saved = True
         End Sub
     End Class

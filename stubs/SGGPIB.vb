@@ -46,7 +46,7 @@ Public Class SGGPIB
     ' Reads the reply to the last command; False when there is none.
     Public Function SGIORead(ByRef Data As String) As Boolean
         If Not OpenFlg OrElse Reply Is Nothing Then Return False
-        Data = Reply
+        Data = Reply & Delimiter
         Reply = Nothing
         Return True
     End Function

@@ -97,7 +97,7 @@ Public Class SGRS232C
             Do
                 Buffer &= RSobj.ReadExisting()
                 If EndMark <> "" AndAlso InStr(Buffer, EndMark) > 0 Then
-                    Data = Left(Buffer, InStr(Buffer, EndMark) - 1)
+                    Data = Left(Buffer, InStr(Buffer, EndMark) + Len(EndMark) - 1)
                     Return True
                 End If
                 If IO_Read_Stop Or Now > Limit Then Exit Do

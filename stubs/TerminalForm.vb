@@ -25,7 +25,7 @@ Public Class TerminalForm
         If Term_IOobj.SGIOWrite(TextCmd.Text) = False Then
             ListLog.Items.Add("Write error")
         ElseIf Term_IOobj.SGIORead(reply) = True Then
-            ListLog.Items.Add("< " & reply)
+            ListLog.Items.Add("< " & reply.TrimEnd(vbCr(0), vbLf(0)))
         Else
             ListLog.Items.Add("No reply")
         End If

@@ -39,10 +39,10 @@ Namespace sigma_usb32lib
             Return True
         End Function
 
-        ' Reads the reply to the last command; False when there is none.
+        ' Reads the reply to the last command, ending with the delimiter; False when there is none.
         Public Function SGIORead(ByRef Data As String) As Boolean
             If Not OpenFlg OrElse Reply Is Nothing Then Return False
-            Data = Reply
+            Data = Reply & Delimiter
             Reply = Nothing
             Return True
         End Function

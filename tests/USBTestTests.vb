@@ -46,7 +46,7 @@ Public Class USBTestTests
                    Dim f As Form4 = Start()
                    Click(f.Button4)
                    Dim term As USB_TerminalForm = Application.OpenForms.OfType(Of USB_TerminalForm)().Single()
-                   For Each cmd As String In {"M:1+P500", "G", "Q:"}
+                   For Each cmd As String In {"H:W", "M:1+P500", "G", "Q:"}
                        term.TextCmd.Text = cmd
                        Click(term.CmdSend)
                    Next

@@ -49,6 +49,9 @@ Friend Class ConnectTestClass
             If IOobj.SG_USBStopListen(IOobj.ID - 1) = False Then GoTo Err_
             Threading.Thread.Sleep(WAIT_USB_STOPLISTEN)
         End If
+        If IOobj.Delimiter <> "" AndAlso InStr(ReadData, IOobj.Delimiter) > 0 Then
+            ReadData = Left(ReadData, InStr(ReadData, IOobj.Delimiter) - 1)
+        End If
         Read_Str = ReadData
 
         Select Case Check_Mode

@@ -101,9 +101,10 @@ Module SGIncludeFile
         inGet_BioStage_Status = Get_Field(Qstatus, 6, ACKNumber)
     End Function
 
-    ' Field Number of the last Count fields of a reply, or "" when there is no such field.
+    ' Field Number of the last Count fields of a reply (its delimiter left out), or "" when there is
+    ' no such field.
     Private Function Get_Field(ByVal Qstatus As String, ByVal Count As Short, ByVal Number As Short) As String
-        Dim Field() As String = Split(Qstatus, ",")
+        Dim Field() As String = Split(Replace(Replace(Qstatus, vbCr, ""), vbLf, ""), ",")
         Dim Index As Integer = UBound(Field) - Count + Number
         If Number < 1 Or Number > Count Or Index < 0 Then
             Get_Field = ""
