@@ -26,7 +26,13 @@ Friend Module Sym
         Global.SYMERA.My.MyProject.Forms.MainForm = Nothing
         Dim f As MainForm = Main
         RemoveHandler f.Load, DirectCast([Delegate].CreateDelegate(GetType(EventHandler), f, "MainForm_Load"), EventHandler)
+        ' A new process starts with new tables.
+        DeviceList = New DeviceListClass : EnvController = New EnvControllerClass
+        EnvKeisoku = New EnvKeisokuClass : EnvSeigyo = New EnvSeigyoClass
+        GraphicAxisCtl = New GraphicAxisCtlClass
+        Mes_Mode = 0 : Mes_Cnt = 0 : OutputFormat = 0 : OutputFile = Nothing
         Langage = Japanese
+        SHOT3xxBioFlg = True
         ProtectFlg = True
         If Not Japanese Then CallOn(f, "Set_Langage")
         SetField(f, "_tabPageManager", New TabPageManager(f.SSTab1))

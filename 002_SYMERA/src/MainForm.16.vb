@@ -47,6 +47,8 @@ Partial Friend Class MainForm
             End If
             ' The file must be closed on this early exit too, or its file number stays taken.
             FileClose(FileNum)
+            ' No row is added for a rejected file, so the slot the caller claimed is freed again.
+            DeviceList.Enable(DevNo) = False
             Exit Sub
         End If
         With DeviceList
