@@ -336,6 +336,9 @@ Partial Friend Class AxisCtlForm
         ' Nothing. Only the first AxisCnt are initialised and wired below.
         For j = 0 To 3
             AxisControll(j) = New AxisCtlClass
+            ' Unused axes too: closing validates every pulse box (Mono), and the designer's 1000 is
+            ' past the BS-302GS limit.
+            TextPulse(j).Text = EnvController.DefaultPulse(CtlNum, j + 1)
         Next
 
         For j = 0 To AxisCnt - 1

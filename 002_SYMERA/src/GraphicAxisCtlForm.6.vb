@@ -34,7 +34,7 @@ Partial Friend Class GraphicAxisCtlForm
             For Cnt = 1 To AxisCnt
                 Axis = GraphicAxisCtl.Axis(CtlNum, Cnt - 1)
                 If Axis Then
-                    If EnvController.unit(CtlNum, Axis) = "パルス" Or EnvController.unit(CtlNum, Axis) = "脈衝" Then
+                    If EnvController.unit(CtlNum, Axis) = "パルス" Or EnvController.unit(CtlNum, Axis) = "脈衝" Or EnvController.unit(CtlNum, Axis) = My.Resources.str194 Then
                         ' Pulse units take the limit as a raw count; other units scale it by
                         ' PulseRate, so 99999 with a rate of 0.001 gives 99.999.
                         mFRValue(Cnt - 1) = 99999
@@ -50,7 +50,7 @@ Partial Friend Class GraphicAxisCtlForm
                 For Cnt = 1 To AxisCnt
                     Axis = GraphicAxisCtl.Axis(CtlNum, Cnt - 1)
                     If Axis Then
-                        If EnvController.unit(CtlNum, Axis) = "パルス" Or EnvController.unit(CtlNum, Axis) = "脈衝" Then
+                        If EnvController.unit(CtlNum, Axis) = "パルス" Or EnvController.unit(CtlNum, Axis) = "脈衝" Or EnvController.unit(CtlNum, Axis) = My.Resources.str194 Then
                             mFRValue(Cnt - 1) = 99999
                         Else
                             mFRValue(Cnt - 1) = 99999 * EnvController.PulseRate(CtlNum, Axis)
@@ -62,7 +62,7 @@ Partial Friend Class GraphicAxisCtlForm
                 For Cnt = 1 To AxisCnt
                     Axis = GraphicAxisCtl.Axis(CtlNum, Cnt - 1)
                     If Axis Then
-                        If EnvController.unit(CtlNum, Axis) = "パルス" Or EnvController.unit(CtlNum, Axis) = "脈衝" Then
+                        If EnvController.unit(CtlNum, Axis) = "パルス" Or EnvController.unit(CtlNum, Axis) = "脈衝" Or EnvController.unit(CtlNum, Axis) = My.Resources.str194 Then
                             mFRValue(Cnt - 1) = 99999
                         Else
                             mFRValue(Cnt - 1) = 99999 * EnvController.PulseRate(CtlNum, Axis)
@@ -75,7 +75,7 @@ Partial Friend Class GraphicAxisCtlForm
             For Cnt = 1 To AxisCnt
                 Axis = GraphicAxisCtl.Axis(CtlNum, Cnt - 1)
                 If Axis Then
-                    If EnvController.unit(CtlNum, Axis) = "パルス" Or EnvController.unit(CtlNum, Axis) = "脈衝" Then
+                    If EnvController.unit(CtlNum, Axis) = "パルス" Or EnvController.unit(CtlNum, Axis) = "脈衝" Or EnvController.unit(CtlNum, Axis) = My.Resources.str194 Then
                         mFRValue(Cnt - 1) = 99999
                     Else
                         mFRValue(Cnt - 1) = 99999 * EnvController.PulseRate(CtlNum, Axis)
@@ -87,7 +87,7 @@ Partial Friend Class GraphicAxisCtlForm
             For Cnt = 1 To AxisCnt
                 Axis = GraphicAxisCtl.Axis(CtlNum, Cnt - 1)
                 If Axis Then
-                    If EnvController.unit(CtlNum, Axis) = "パルス" Or EnvController.unit(CtlNum, Axis) = "脈衝" Then
+                    If EnvController.unit(CtlNum, Axis) = "パルス" Or EnvController.unit(CtlNum, Axis) = "脈衝" Or EnvController.unit(CtlNum, Axis) = My.Resources.str194 Then
                         mFRValue(Cnt - 1) = 99999
                     Else
                         mFRValue(Cnt - 1) = 99999 * EnvController.PulseRate(CtlNum, Axis)
@@ -102,7 +102,7 @@ Partial Friend Class GraphicAxisCtlForm
                     ' When LsLev is off, the fixed value is used whatever the axis unit is, with
                     ' no PulseRate scaling.
                     If EnvController.LsLev(CtlNum, Axis) Then
-                        If EnvController.unit(CtlNum, Axis) = "パルス" Or EnvController.unit(CtlNum, Axis) = "脈衝" Then
+                        If EnvController.unit(CtlNum, Axis) = "パルス" Or EnvController.unit(CtlNum, Axis) = "脈衝" Or EnvController.unit(CtlNum, Axis) = My.Resources.str194 Then
                             mFRValue(Cnt - 1) = 99999
                         Else
                             mFRValue(Cnt - 1) = 99999 * EnvController.PulseRate(CtlNum, Axis)
@@ -118,7 +118,7 @@ Partial Friend Class GraphicAxisCtlForm
                 Axis = GraphicAxisCtl.Axis(CtlNum, Cnt - 1)
                 If Axis Then
                     If EnvController.LsLev(CtlNum, Axis) Then
-                        If EnvController.unit(CtlNum, Axis) = "パルス" Or EnvController.unit(CtlNum, Axis) = "脈衝" Then
+                        If EnvController.unit(CtlNum, Axis) = "パルス" Or EnvController.unit(CtlNum, Axis) = "脈衝" Or EnvController.unit(CtlNum, Axis) = My.Resources.str194 Then
                             mFRValue(Cnt - 1) = 99999
                         Else
                             mFRValue(Cnt - 1) = 99999 * EnvController.PulseRate(CtlNum, Axis)
@@ -134,7 +134,7 @@ Partial Friend Class GraphicAxisCtlForm
                 Axis = GraphicAxisCtl.Axis(CtlNum, Cnt - 1)
                 If Axis Then
                     If EnvController.LsLev(CtlNum, Axis) Then
-                        If EnvController.unit(CtlNum, Axis) = "パルス" Or EnvController.unit(CtlNum, Axis) = "脈衝" Then
+                        If EnvController.unit(CtlNum, Axis) = "パルス" Or EnvController.unit(CtlNum, Axis) = "脈衝" Or EnvController.unit(CtlNum, Axis) = My.Resources.str194 Then
                             mFRValue(Cnt - 1) = 99999
                         Else
                             mFRValue(Cnt - 1) = 99999 * EnvController.PulseRate(CtlNum, Axis)
@@ -149,7 +149,7 @@ Partial Friend Class GraphicAxisCtlForm
             For Cnt = 1 To AxisCnt
                 Axis = GraphicAxisCtl.Axis(CtlNum, Cnt - 1)
                 If Axis Then
-                    If EnvController.unit(CtlNum, Axis) = "パルス" Or EnvController.unit(CtlNum, Axis) = "脈衝" Then
+                    If EnvController.unit(CtlNum, Axis) = "パルス" Or EnvController.unit(CtlNum, Axis) = "脈衝" Or EnvController.unit(CtlNum, Axis) = My.Resources.str194 Then
                         mFRValue(Cnt - 1) = 99999
                     Else
                         mFRValue(Cnt - 1) = 99999 * EnvController.PulseRate(CtlNum, Axis)
@@ -161,7 +161,7 @@ Partial Friend Class GraphicAxisCtlForm
             For Cnt = 1 To AxisCnt
                 Axis = GraphicAxisCtl.Axis(CtlNum, Cnt - 1)
                 If Axis Then
-                    If EnvController.unit(CtlNum, Axis) = "パルス" Or EnvController.unit(CtlNum, Axis) = "脈衝" Then
+                    If EnvController.unit(CtlNum, Axis) = "パルス" Or EnvController.unit(CtlNum, Axis) = "脈衝" Or EnvController.unit(CtlNum, Axis) = My.Resources.str194 Then
                         ' These measurement points use a limit of 32767 instead of 99999, scaled
                         ' the same way for non-pulse units.
                         mFRValue(Cnt - 1) = 32767
@@ -187,7 +187,7 @@ Partial Friend Class GraphicAxisCtlForm
             For Cnt = 1 To AxisCnt
                 Axis = GraphicAxisCtl.Axis(CtlNum, Cnt - 1)
                 If Axis Then
-                    If EnvController.unit(CtlNum, Axis) = "パルス" Or EnvController.unit(CtlNum, Axis) = "脈衝" Then
+                    If EnvController.unit(CtlNum, Axis) = "パルス" Or EnvController.unit(CtlNum, Axis) = "脈衝" Or EnvController.unit(CtlNum, Axis) = My.Resources.str194 Then
                         mFRValue(Cnt - 1) = 99999
                     Else
                         mFRValue(Cnt - 1) = 99999 * EnvController.PulseRate(CtlNum, Axis)
@@ -199,7 +199,7 @@ Partial Friend Class GraphicAxisCtlForm
             For Cnt = 1 To AxisCnt
                 Axis = GraphicAxisCtl.Axis(CtlNum, Cnt - 1)
                 If Axis Then
-                    If EnvController.unit(CtlNum, Cnt) = "パルス" Or EnvController.unit(CtlNum, Cnt) = "脈衝" Then
+                    If EnvController.unit(CtlNum, Cnt) = "パルス" Or EnvController.unit(CtlNum, Cnt) = "脈衝" Or EnvController.unit(CtlNum, Cnt) = My.Resources.str194 Then
                         mFRValue(Cnt - 1) = 99999
                     Else
                         mFRValue(Cnt - 1) = 99999 * EnvController.PulseRate(CtlNum, Axis)
