@@ -30,6 +30,10 @@ Friend Module Sym
         DeviceList = New DeviceListClass : EnvController = New EnvControllerClass
         EnvKeisoku = New EnvKeisokuClass : EnvSeigyo = New EnvSeigyoClass
         GraphicAxisCtl = New GraphicAxisCtlClass
+        Array.Clear(SGobj, 0, SGobj.Length)
+        For Each flags As Boolean() In {SGForm, RSTerm, GPTerm, USBTerm}
+            Array.Clear(flags, 0, flags.Length)
+        Next
         Mes_Mode = 0 : Mes_Cnt = 0 : OutputFormat = 0 : OutputFile = Nothing
         Langage = Japanese
         SHOT3xxBioFlg = True

@@ -414,7 +414,7 @@ ErrorExit:
 		ToVar.Trigger(ToNo) = FromVar.Trigger(FromNo)
 
 		' Per-axis values; the first index is the controller, the second the axis.
-		For i = ToNo To 4
+		For i = 1 To 4
 			ToVar.AxisName(ToNo, i) = FromVar.AxisName(FromNo, i)
 			ToVar.Connect(ToNo, i) = FromVar.Connect(FromNo, i)
 			ToVar.DefaultPulse(ToNo, i) = FromVar.DefaultPulse(FromNo, i)

@@ -542,12 +542,15 @@ Skip_COM_ENT_Close:
 
             'Terminal に通信オブジェクトを渡す
             'RS 232 or GP IB or USB
+            ' A terminal that closes frees its port's flag again.
+            Dim TermNo As Short = DeviceList.Dev_No(SelItem)
             If DeviceList.Dev_IF(SelItem) = 1 Then
                 ' One terminal per port. The flag is set before Show, and a second request gets
                 ' the already-open message.
                 If RSTerm(DeviceList.Dev_No(SelItem)) = False Then
                     RS232CTerm.Term_IOobj = RSobj(DeviceList.Dev_No(SelItem))
                     RSTerm(DeviceList.Dev_No(SelItem)) = True
+                    AddHandler RS232CTerm.FormClosed, Sub() RSTerm(TermNo) = False
                     RS232CTerm.Show()
                 Else
                     Err_Flg = True
@@ -556,6 +559,7 @@ Skip_COM_ENT_Close:
                 If GPTerm(DeviceList.Dev_No(SelItem)) = False Then
                     GPIBTerm.Term_IOobj = GPobj(DeviceList.Dev_No(SelItem))
                     GPTerm(DeviceList.Dev_No(SelItem)) = True
+                    AddHandler GPIBTerm.FormClosed, Sub() GPTerm(TermNo) = False
                     GPIBTerm.Show()
                 Else
                     Err_Flg = True
@@ -564,6 +568,7 @@ Skip_COM_ENT_Close:
                 If USBTerm(DeviceList.Dev_No(SelItem)) = False Then
                     USBTermForm.Term_IOobj = USBobj(DeviceList.Dev_No(SelItem))
                     USBTerm(DeviceList.Dev_No(SelItem)) = True
+                    AddHandler USBTermForm.FormClosed, Sub() USBTerm(TermNo) = False
                     USBTermForm.Show()
                 Else
                     Err_Flg = True
