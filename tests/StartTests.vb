@@ -21,6 +21,19 @@ Public Class StartTests
                End Sub)
     End Sub
 
+    <Fact> Public Sub TrialReminderBlinksOnAndOff()
+        RunSta(Sub()
+                   Dim f As MainForm = Start()
+                   Dim seen As New List(Of Integer)
+                   For i As Integer = 1 To 2
+                       CallOn(f, "Timer2_Tick", f.Timer2, EventArgs.Empty)
+                       seen.Add(f.Timer2.Interval)
+                   Next
+                   Assert.Equal(New Integer() {500, 1500}, seen.OrderBy(Function(x) x).ToArray())
+                   f.Close()
+               End Sub)
+    End Sub
+
     <Fact> Public Sub StartShowsEnglishOrJapaneseCaptions()
         RunSta(Sub()
                    Dim f As MainForm = Start()
