@@ -61,9 +61,9 @@ Friend Class DeviceUseDialog
             Interval = d_Interval
         End Get
         Set(ByVal Value As Short)
-            ' Values outside 0 to 999 are ignored and the previous interval is kept. The unit is
-            ' 100 ms, so 10 means one second.
-            If Value >= 0 And Value <= 999 Then
+            ' Values outside 0 to 9999, the range TextInterval accepts, are ignored and the previous
+            ' interval is kept. The unit is 100 ms, so 10 means one second.
+            If Value >= 0 And Value <= 9999 Then
                 d_Interval = Value
             End If
         End Set
@@ -102,7 +102,8 @@ Friend Class DeviceUseDialog
 
     Private Sub OKButton_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles OKButton.Click
         d_Answer = True
-        Me.SelDevListNo = SelDevNo
+        ' SelDevListNo counts devices from 0, as AddCommand_Click adds 1; SelDevNo 0 (no pick) gives -1.
+        Me.SelDevListNo = SelDevNo - 1
         ' Option Strict is off, so the text is converted to Short implicitly. A value the setter
         ' rejects leaves Interval unchanged.
         Me.Interval = TextInterval.Text
@@ -142,6 +143,8 @@ Friend Class DeviceUseDialog
         ComboExePos.SelectedIndex = Me.ExePosition - 1
         TextInterval.Text = Me.Interval
 
+        ' The form is shown again after each close, and Load runs each time.
+        ListViewDevice.Columns.Clear()
         If Langage Then
             ' Converting to twips and back gives about half and a quarter of the list width. For
             ' 337 px that is about 168 and 84.
@@ -234,7 +237,8 @@ Friend Class DeviceUseDialog
     End Sub
 
     Private Sub ListViewDevice_ItemSelectionChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.ListViewItemSelectionChangedEventArgs) Handles ListViewDevice.ItemSelectionChanged
-        SelDevItem = e.ItemIndex
+        ' Rows count from 0 and DevListD from 1.
+        SelDevItem = e.ItemIndex + 1
         ' Selecting a row converts its row index back to a device slot through DevListD.
         SelDevNo = DevListD(SelDevItem)
     End Sub

@@ -1815,6 +1815,9 @@ Err_Exit:
                 Cnt = Cnt + 1
             End If
         End If
+        ' CellPos counts the text columns written, the time column included, so that column n
+        ' is padded to end at Text_SpaceNum * n.
+        CellPos = If(Time_Write, 1S, 0S)
         For Cnt1 = 1 To ExeProc(2).Exe_Cnt
             ' Checked once per device. WorkData holds CellCnt cells, numbered 0 to CellCnt - 1.
             If Cnt > (CellCnt - 1) Then
@@ -1824,20 +1827,14 @@ Err_Exit:
             DevNo = ExeProc(2).Exe_Tbl(Cnt1)
             EnvNum = DeviceList.Dev_Env(DevNo)
 			'Telで表示されたケースの位置を調整する
-			CellPos = Cnt1
-			' CellPos is the 1-based field position used for padding, shifted by one when the time
-			' column comes first. With Text_SpaceNum 12 and time on, the second device (CellPos 3)
-			' pads the line to 36 characters.
-			If Time_Write = True Then
-				CellPos = Cnt1 + 1
-			End If
 			If DeviceList.Dev_kind(DevNo) = 1 Then
                 For Dum = 1 To EnvController.AxisNum(EnvNum)
                     If EnvController.Connect(EnvNum, EnvController.ExeTurn(EnvNum, Dum)) = True Then
 						If OutputFormat = 1 Then
                             tData = tData & MarkCtl(EnvNum, EnvController.ExeTurn(EnvNum, Dum) - 1).CurrentPosition() & Text_SEPARATOR
-                            If Len(tData) < ((Text_SpaceNum * CellPos) + (Text_SpaceNum * (Dum - 1))) Then
-                                tData = tData & Space(((Text_SpaceNum * CellPos) + (Text_SpaceNum * (Dum - 1))) - Len(tData))
+                            CellPos = CellPos + 1
+                            If Len(tData) < (Text_SpaceNum * CellPos) Then
+                                tData = tData & Space((Text_SpaceNum * CellPos) - Len(tData))
                             End If
                         ElseIf OutputFormat = 2 Then
                             WorkData(Cnt) = MarkCtl(EnvNum, EnvController.ExeTurn(EnvNum, Dum) - 1).CurrentPosition()
@@ -1859,6 +1856,7 @@ Err_Exit:
                         ' in Excel output.
                         tData = tData & Mid(EnvKeisoku.Red_Str(EnvNum), EnvKeisoku.Edit_Start(EnvNum), EnvKeisoku.Edit_Length(EnvNum)) & Text_SEPARATOR
                     End If
+                    CellPos = CellPos + 1
                     If Len(tData) < (Text_SpaceNum * CellPos) Then
                         tData = tData & Space((Text_SpaceNum * CellPos) - Len(tData))
                     End If
@@ -1887,6 +1885,7 @@ Err_Exit:
                 If OutputFormat = 1 Then
                     ' A control unit logs the command it sent, not its reply.
                     tData = tData & EnvSeigyo.Wrt_Str(EnvNum) & Text_SEPARATOR
+                    CellPos = CellPos + 1
                     If Len(tData) < (Text_SpaceNum * CellPos) Then
                         tData = tData & Space((Text_SpaceNum * CellPos) - Len(tData))
                     End If
