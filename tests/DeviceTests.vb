@@ -207,6 +207,27 @@ Public Class DeviceTests
         End Sub)
     End Sub
 
+    ' Protocol combo of a SHOT/MARK-102: Mark-102 uses FGrid102, MINI-5P the CSG grid with the 5P speed form.
+    <Fact> Public Sub ProtocolChoiceSwapsTheGrid()
+        RunSta(Sub()
+            Dim f As MainForm = Start()
+            Dim row As Short = AddDevice(f, 1)
+            Configure(f, row, Sub(d)
+                d.ComboDev.SelectedIndex = 3
+                OnOpen(Of DeviceControllerDialog)(Sub(c)
+                    Dim first As Boolean = c.FGrid102.Visible
+                    c.CmbAnsMode.SelectedIndex = 1 - c.CmbAnsMode.SelectedIndex
+                    Assert.NotEqual(first, c.FGrid102.Visible)
+                    Assert.Equal(first, c.FGridCSG.Visible)
+                    Assert.Equal(c.CmbAnsMode.SelectedIndex = 0, c.AnsMode)
+                    Click(c.OKButton)
+                End Sub)
+                Click(d.CommandSet)
+                Click(d.OKButton)
+            End Sub)
+        End Sub)
+    End Sub
+
     ' Job 31 graphic settings.
     <Fact> Public Sub GraphicSettingsAreStoredOnOK()
         RunSta(Sub()

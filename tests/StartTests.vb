@@ -46,9 +46,12 @@ Public Class StartTests
                End Sub)
     End Sub
 
-    <Fact> Public Sub VersionShowsAboutAndEndAsksFirst()
+    <Fact> Public Sub SplashClosesVersionShowsAboutAndEndAsksFirst()
         RunSta(Sub()
                    Dim f As MainForm = Start()
+                   Dim t As Date = Now
+                   Global.SYMERA.My.MyProject.Forms.frmSplash.ShowDialog()
+                   Assert.InRange((Now - t).TotalSeconds, 1, 10)
                    f.Mnu_Info_Ver.PerformClick()
                    Application.DoEvents()
                    Dim about As frmAbout = Application.OpenForms.OfType(Of frmAbout)().Single()
