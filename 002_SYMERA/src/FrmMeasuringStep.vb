@@ -279,7 +279,7 @@ ERR_HANDLER:
 		
 Form_Load_FINISH: 
 		If DispBookName <> "" Then
-            xlApp.worksheets(NowDispSheetNo).Activate()
+            xlApp.workbooks(DispBookName).worksheets(NowDispSheetNo).Activate()
         End If
 
         Call SetButton()

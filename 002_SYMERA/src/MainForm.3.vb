@@ -50,8 +50,8 @@ Partial Friend Class MainForm
 
     End Sub
     ''' <summary>
-    ''' The text branch and the Excel branch share one dialog. Settings made here, such as
-    ''' CheckFileExists, stay on CDlSave for later calls.
+    ''' The text branch and the Excel branch share one dialog; the text branch turns off the
+    ''' CheckFileExists that the Excel branch turns on, so a new text file can be named.
     ''' </summary>
     Private Sub CmdSaveFileRef_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdSaveFileRef.Click
         '=======================================================================
@@ -79,6 +79,7 @@ Partial Friend Class MainForm
                 .Filter = "Text(*.txt) | *.txt"
                 .FileName = sFile
                 .InitialDirectory = sPath
+                .CheckFileExists = False
                 If .ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                     Plan.CsvFileName = CDlSave.FileName
                     TxtSaveFile.Text = CDlSave.FileName

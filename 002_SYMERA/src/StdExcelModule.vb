@@ -962,7 +962,7 @@ errExit:
 
             'ブックの表示設定
             If DispBookName <> "" Then
-                xlApp.worksheets(NowDispSheetNo).Activate()
+                xlApp.workbooks(DispBookName).worksheets(NowDispSheetNo).Activate()
             End If
 
             While True
