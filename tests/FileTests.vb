@@ -110,6 +110,13 @@ Public Class FileTests
                    Assert.Equal(3, f.ListView1.Items.Count)
                    Assert.Equal(1000, USBobj(3).TimeOut)
                    Assert.True(USBobj(3).IO_Open_State)
+                   ' A device loaded into the settings slot of a deleted one gets its axes again.
+                   f.ListView1.Items(2).Selected = True
+                   Click(f.CommandDel)
+                   AnswerFile(f.CDlOpen, path)
+                   f.Mnu_DeviceFile_Load.PerformClick()
+                   Assert.Equal(3, f.ListView1.Items.Count)
+                   Assert.Same(USBobj(3), MarkCtl(DeviceList.Dev_Env(3), 0).IOobj)
                    ' A rejected file adds no row and leaves no slot taken.
                    IO.File.WriteAllLines(path, {"[Program]Other"})
                    AnswerFile(f.CDlOpen, path)

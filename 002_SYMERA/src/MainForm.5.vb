@@ -351,6 +351,7 @@ Partial Friend Class MainForm
                 For AxisNo As Short = GP20_AxisIch To GP20_AxisAzimuth
 
                     ' データ設定
+                    MarkCtl(.Dev_Env(DevListNo), AxisNo) = New AxisCtlClass
                     MarkCtl(.Dev_Env(DevListNo), AxisNo).AxisNo = AxisNo + 1
                     ' The I/O and form links are cleared for every axis of this slot. The
                     ' interface loop below sets IOobj again, so no link left from an earlier
