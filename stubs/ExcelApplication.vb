@@ -4,8 +4,8 @@
 ' (.xls cannot be read). There is no window: Visible, WindowState and ScrollRow are only kept.
 ' Only the members SYMERA calls. As in Excel, a number typed as text is stored as a number, a book
 ' is written only when it has changes, and Close() without SaveChanges asks about them while
-' DisplayAlerts is on.
-' A book never saved goes to DefaultFilePath (the program's folder) as <Name>.xlsx. Books that are
+' DisplayAlerts is on. As in Excel, two books of the same name are not open at once.
+' A book never saved goes to the program's folder as <Name>.xlsx. Books that are
 ' still open and unsaved when the program ends, because it left Excel open to the user, are saved
 ' then, as the user would have done.
 Imports System.Collections
@@ -21,7 +21,6 @@ Namespace Excel
         Public Visible As Boolean
         Public DisplayAlerts As Boolean = True
         Public WindowState As Integer = -4143 'xlNormal
-        Public DefaultFilePath As String = AppDomain.CurrentDomain.BaseDirectory
         Public Selection As Range
         Public ReadOnly Workbooks As New Workbooks(Me)
         Public ReadOnly Windows As New Windows(Me)
@@ -105,6 +104,9 @@ Namespace Excel
         End Property
 
         Public Function Open(ByVal Filename As String) As Workbook
+            If List.Exists(Function(Book) String.Compare(Book.Name, Workbook.FileNameOf(Filename), True) = 0) Then
+                Throw New InvalidOperationException("A book named '" & Workbook.FileNameOf(Filename) & "' is already open.")
+            End If
             Return Activate(New Workbook(App, New XLWorkbook(Filename), Filename))
         End Function
 
@@ -134,7 +136,7 @@ Namespace Excel
         Friend ReadOnly Book As XLWorkbook
         Friend ReadOnly Window As Window
         Public Name As String
-        Friend FullName As String
+        Public FullName As String
         Friend Saved As Boolean = True
         Public ReadOnly Worksheets As Sheets
 
@@ -183,11 +185,11 @@ Namespace Excel
 
         Friend Sub Save()
             If FullName = "" Then
-                FullName = System.IO.Path.Combine(App.DefaultFilePath, Name & ".xlsx")
+                FullName = System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, Name & ".xlsx")
                 Dim Number As Integer = 1
                 While System.IO.File.Exists(FullName)
                     Number += 1
-                    FullName = System.IO.Path.Combine(App.DefaultFilePath, Name & " (" & Number & ").xlsx")
+                    FullName = System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, Name & " (" & Number & ").xlsx")
                 End While
                 Name = FileNameOf(FullName)
             End If

@@ -187,10 +187,15 @@ Public Class DeviceTests
             Dim f As MainForm = Start()
             Dim row As Short = AddDevice(f, 1)
             Configure(f, row, Sub(d)
-                d.ComboDev.SelectedIndex = 22
+                d.ComboDev.SelectedIndex = 0
                 OnOpen(Of DeviceControllerDialog)(Sub(c)
                     c.TextStopTimeOut.Text = "45"
                     c._OptAxisCtlType_1.Checked = True
+                    ' A speed typed for axis 1 is stored in capitals and copied to axis 2.
+                    c.FGridCSG.CurrentCell = c.FGridCSG(2, 6)
+                    c.FGridCSG.BeginEdit(True)
+                    c.FGridCSG.EditingControl.Text = "2s200f500r50s200f500r50"
+                    c.FGridCSG.EndEdit()
                     Click(c.OKButton)
                 End Sub)
                 Click(d.CommandSet)
@@ -204,6 +209,7 @@ Public Class DeviceTests
             End Sub)
             Assert.Equal(45S, EnvController.StopTimeOut(1))
             Assert.True(GraphicAxisCtl.AxisCtlType(1))
+            Assert.Equal({"2S200F500R50S200F500R50", "2S200F500R50S200F500R50"}, {EnvController.Speed1(1, 1), EnvController.Speed1(1, 2)})
         End Sub)
     End Sub
 
@@ -393,8 +399,15 @@ Public Class DeviceTests
             Configure(f, 2, Sub(d)
                 d.ComboDev.SelectedIndex = 2
                 Assert.Equal(3S, EnvController.ControllerType(env))
+                OnOpen(Of DeviceControllerDialog)(Sub(c)
+                    c.CmbHokan.SelectedIndex = 0
+                    Click(c.OKButton)
+                End Sub)
+                Click(d.CommandSet)
+                Assert.True(EnvController.Hokan(env))
                 Click(d.CancelButton_Renamed)
             End Sub)
+            Assert.False(EnvController.Hokan(env))
             Assert.Equal(60S, EnvController.ControllerType(env))
             Assert.Equal("S50F100R10", EnvController.Speed1(env, 1))
             Assert.True(EnvController.Enable(env))

@@ -222,6 +222,8 @@ Public Class ExcelTests
                    f.OptSave(1).Checked = True
                    f.CmbMeasType.SelectedIndex = 1
                    Assert.Equal(2S, Plan.type)
+                   CallOn(f, "ReadyExcelMeasTab")
+                   Assert.Equal({"Not specified", "Marking"}, f.CmbMeasType.Items.Cast(Of String))
                    Assert.True(f.FrameMarkDev.Visible And f.OptSave(0).Checked)
                    Assert.False(f.ChkMultiSheet.Visible Or f.OptSave(1).Enabled)
                    CallOn(f, "LblMarkDev_Click", f.LblMarkDev, EventArgs.Empty)
@@ -275,6 +277,17 @@ Public Class ExcelTests
                    Assert.Matches("^H\|R\|[0-9.]+\|$", r(2))
                    Assert.Matches("^200\|150\|[0-9.]+\|$", r(3))
                    Assert.Equal(inst, Rows(res, "Title")(4).Split("|"c)(1))
+                   ' A result book named as the instruction book, in another folder, is refused and neither book changes.
+                   Dim same As String = IO.Path.Combine(IO.Directory.CreateDirectory(TempFile("")).FullName, IO.Path.GetFileName(inst))
+                   IO.File.Copy(Book(""), same)
+                   SaveTo(f, 2, same)
+                   Run()
+                   Assert.StartsWith(Global.SYMERA.My.Resources.str1090, MsgTexts.Single())
+                   For Each p As String In {inst, same}
+                       Using wb As New XLWorkbook(p)
+                           Assert.Equal(1, wb.Worksheets.Count)
+                       End Using
+                   Next
                End Sub)
     End Sub
 

@@ -55,9 +55,11 @@ Public Class FileTests
                    EnvController.Test_Str(DeviceList.Dev_Env(1)) = "Q:" : EnvController.Check_Mode(DeviceList.Dev_Env(1)) = 2
                    EnvKeisoku.Test_Str(DeviceList.Dev_Env(2)) = "READ?" : EnvKeisoku.Check_Mode(DeviceList.Dev_Env(2)) = 1
                    Auto_Test = True : Text_SEPARATOR = ";"
+                   GPobj(5).TimeOut = 2.5
                    AnswerFile(f.CDlSave, path)
                    f.Mnu_File_Save.PerformClick()
                    Assert.Equal(path, EMSFile)
+                   GPobj(5).TimeOut = 1
 
                    f = Start()
                    CallOn(f, "InitAllData")
@@ -74,6 +76,7 @@ Public Class FileTests
                    Assert.True(DeviceSim.SimBus.Device("GPIB5").Reads > reads)
                    Assert.False(CBool(Field(f, "MsgProgramTabClick")))
                    Assert.Equal(";", Text_SEPARATOR)
+                   Assert.Equal(2.5!, GPobj(5).TimeOut)
                    f.Close()
                    IO.File.Delete(path)
                End Sub)
@@ -89,6 +92,7 @@ Public Class FileTests
                    Set_Comm_State(USB, 3, C_COMM_OPEN_STATE)
                    AnswerFile(f.CDlSave, path)
                    f.Mnu_DeviceFile_Save.PerformClick()
+                   Assert.Equal("[Program]SYMERA(Ver.6.0.6)", IO.File.ReadLines(path).First())
                    USBobj(3).TimeOut = 500
 
                    MsgAnswer = "No"
@@ -124,6 +128,17 @@ Public Class FileTests
                    Assert.Equal("The form of a device file is not right.", MsgTexts.Last())
                    Assert.Equal(3, f.ListView1.Items.Count)
                    Assert.False(DeviceList(4))
+                   ' Each model's file loads back with the command class its registration gives it.
+                   MsgAnswer = "No"
+                   For Each model As Integer In {25, 29, 32, 33, 34}
+                       AddDevice(f, 0, "M", model, 2, 2)
+                       Dim cls As Type = SGobj(DeviceList.Dev_Env(f.ListView1.Items.Count)).GetType()
+                       AnswerFile(f.CDlSave, path)
+                       f.Mnu_DeviceFile_Save.PerformClick()
+                       AnswerFile(f.CDlOpen, path)
+                       f.Mnu_DeviceFile_Load.PerformClick()
+                       Assert.IsType(cls, SGobj(DeviceList.Dev_Env(f.ListView1.Items.Count)))
+                   Next
                    f.Close()
                    IO.File.Delete(path)
                End Sub)

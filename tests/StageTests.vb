@@ -354,7 +354,9 @@ Public Class StageTests
                 Dim f As MainForm = Begin()
                 Sim(9).Answer("M:1+P250")
                 SetUpGraphic(f, 9, {1, 2, 0})
+                Dim shown As GraphicAxisCtlForm = Nothing
                 Graphic(f, Sub(g)
+                    shown = g
                     Click(g.CmdAreaCenter)
                     Assert.Equal({-5000.0, -5000.0}, {CurOffset(0), CurOffset(1)})
                     Click(g.CmdAreaRight)
@@ -370,6 +372,8 @@ Public Class StageTests
                     CallOn(g, "PctArea_MouseMove", g.PctArea, New MouseEventArgs(MouseButtons.None, 0, 0, 0, 0))
                     Assert.Equal("Cursor (-375 , 625 , 0)", g.LblCursor.Text)
                 End Sub)
+                ' A mouse move as 終了 closes the window reads no disposed graphics.
+                CallOn(shown, "PctArea_MouseMove", shown.PctArea, New MouseEventArgs(MouseButtons.None, 0, 0, 0, 0))
             End Sub)
     End Sub
 

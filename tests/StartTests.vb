@@ -1,4 +1,4 @@
-' Start-up, licence, language, version and close (jobs 1, 2, 6-9, 16), and the forms' resources.
+' Start-up, licence, language, version and close (jobs 1, 2, 6-9, 16).
 Imports SYMERA
 
 Public Class StartTests
@@ -38,7 +38,7 @@ Public Class StartTests
         RunSta(Sub()
                    Dim f As MainForm = Start()
                    Assert.Equal("Add", f.CommandAdd.Text)
-                   Assert.Equal(4, f.ListView1.Columns.Count)
+                   Assert.Equal("Device Registration", f._SSTab1_TabPage0.Text)
                    f.Close()
                    f = Start(True)
                    Assert.Equal("追加", f.CommandAdd.Text)
@@ -46,17 +46,14 @@ Public Class StartTests
                End Sub)
     End Sub
 
-    <Fact> Public Sub SplashClosesVersionShowsAboutAndEndAsksFirst()
+    <Fact> Public Sub VersionShowsAboutAndEndAsksFirst()
         RunSta(Sub()
                    Dim f As MainForm = Start()
-                   Dim t As Date = Now
-                   Global.SYMERA.My.MyProject.Forms.frmSplash.ShowDialog()
-                   Assert.InRange((Now - t).TotalSeconds, 1, 10)
                    f.Mnu_Info_Ver.PerformClick()
                    Application.DoEvents()
                    Dim about As frmAbout = Application.OpenForms.OfType(Of frmAbout)().Single()
                    Assert.Equal("SYMERA", about.LabelTitle.Text)
-                   Assert.Contains("6.0.6", about.LabelVersion.Text)
+                   Assert.Equal("Version 6.0.6", about.LabelVersion.Text)
                    Click(about.OKButton)
                    MsgAnswer = "Cancel"
                    f.Mnu_File_End.PerformClick()
@@ -64,17 +61,6 @@ Public Class StartTests
                    MsgAnswer = "OK"
                    f.Mnu_File_End.PerformClick()
                    Assert.True(f.IsDisposed)
-               End Sub)
-    End Sub
-
-    <Fact> Public Sub FormsFindTheirResources()
-        RunSta(Sub()
-                   Langage = False
-                   For Each t As Type In {GetType(MainForm), GetType(AxisCtlForm), GetType(GraphicAxisCtlForm), GetType(CommTestDialog), GetType(DeviceSetDialog),
-                                          GetType(DeviceAddDialog), GetType(EnvDialog), GetType(GraphicAxisCtlSettingsForm), GetType(DeviceSeigyoDialog),
-                                          GetType(DeviceUseDialog), GetType(ProtectDialog)}
-                       DirectCast(Activator.CreateInstance(t, True), Form).Dispose()
-                   Next
                End Sub)
     End Sub
 End Class

@@ -251,7 +251,7 @@ L0:
         Me.TxtInputCSG.Visible = False
     End Sub
 
-    Private Sub FGridCSG_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles FGridCSG.CellValidated
+    Private Sub FGridCSG_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles FGridCSG.CellEndEdit
         '検証後の処理
         Const TOP_ROWS = 2
         Dim i As Short
@@ -326,7 +326,7 @@ L0:
         Me.TxtInput102.Visible = False
     End Sub
 
-    Private Sub FGrid102_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles FGrid102.CellValidated
+    Private Sub FGrid102_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles FGrid102.CellEndEdit
         '検証後の処理
         Dim TmpTxt As String
 
@@ -400,7 +400,7 @@ L0:
         Me.TxtInput2XX.Visible = False
     End Sub
 
-    Private Sub FGrid2XX_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles FGrid2XX.CellValidated
+    Private Sub FGrid2XX_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles FGrid2XX.CellEndEdit
         '検証後の処理
         Dim TmpTxt As String
 
@@ -473,7 +473,7 @@ L0:
         Me.TxtInputMS.Visible = False
     End Sub
 
-    Private Sub FGridMS_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles FGridMS.CellValidated
+    Private Sub FGridMS_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles FGridMS.CellEndEdit
         '検証後の処理
         Dim TmpTxt As String
 
@@ -535,7 +535,7 @@ L0:
         Me.TxtInputOMEC.Visible = False
     End Sub
 
-    Private Sub FGridOMEC_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles FGridOMEC.CellValidated
+    Private Sub FGridOMEC_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles FGridOMEC.CellEndEdit
         '検証後の処理
         Const TOP_ROWS = 2
         Dim i As Short

@@ -39,7 +39,7 @@ Partial Class DeviceControllerDialog
         TxtInputPKA.Visible = False
     End Sub
 
-    Private Sub FGridPKA_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles FGridPKA.CellValidated
+    Private Sub FGridPKA_CellValidated(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles FGridPKA.CellEndEdit
         If e.ColumnIndex < 2 Then
             Exit Sub
         ElseIf e.RowIndex >= 6 And e.RowIndex <= 9 Then

@@ -17,21 +17,23 @@ Partial Friend Class GraphicAxisCtlForm
     End Function
 
     ''' <summary>
-    ''' Converts between the picture units of ConvZahyoToPctZahyo and pixels, through the scale that
+    ''' Converts between the picture units of ConvZahyoToPctZahyo and pixels, by the same scale that
     ''' Load and OptZoom give G_PctArea and G_PctAreaZ (the Z picture keeps pixels across).
     ''' </summary>
     Private Function PctTransform(ByVal pic As PictureBox, ByVal X As Single, ByVal Y As Single, ByVal ToPixel As Boolean) As PointF
-        Dim Pts() As PointF = {New PointF(X, Y)}
-        Dim Mtx As Drawing2D.Matrix
+        Dim ScaleX, ScaleY As Single
         If pic Is PctAreaZ Then
-            Mtx = G_PctAreaZ.Transform
+            ScaleX = 1
+            ScaleY = PctAreaZ.Height / CurArea(2)
         Else
-            Mtx = G_PctArea.Transform
+            ScaleX = PctArea.Width / CurArea(0)
+            ScaleY = PctArea.Height / CurArea(1)
         End If
-        If ToPixel = False Then Mtx.Invert()
-        Mtx.TransformPoints(Pts)
-        Mtx.Dispose()
-        PctTransform = Pts(0)
+        If ToPixel Then
+            PctTransform = New PointF(X * ScaleX, Y * ScaleY)
+        Else
+            PctTransform = New PointF(X / ScaleX, Y / ScaleY)
+        End If
     End Function
 
     ''' <summary>

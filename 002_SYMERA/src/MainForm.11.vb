@@ -270,12 +270,12 @@ Partial Friend Class MainForm
                     CmbMeasType.Items.Add("マーキング")
             End Select
         Else
-            CmbMeasType.Items.Add(My.Resources.str1050)
+            CmbMeasType.Items.Add(My.Resources.str1064)
             Select Case Plan.type
                 Case TYPE_OK_NG
                     CmbMeasType.Items.Add(My.Resources.str881)
                 Case TYPE_MARKING
-                    CmbMeasType.Items.Add(My.Resources.str1051)
+                    CmbMeasType.Items.Add(My.Resources.str1065)
             End Select
         End If
         ' Marks each available meter that already appears in the measuring list.

@@ -407,6 +407,7 @@ ErrorExit:
 		ToVar(ToNo) = FromVar(FromNo)
 		ToVar.ExeBit(ToNo) = FromVar.ExeBit(FromNo)
 		ToVar.Hosei(ToNo) = FromVar.Hosei(FromNo)
+		ToVar.Hokan(ToNo) = FromVar.Hokan(FromNo)
 		ToVar.IOmode(ToNo) = FromVar.IOmode(FromNo)
 		ToVar.IOsign(ToNo) = FromVar.IOsign(FromNo)
 		ToVar.StopTimeOut(ToNo) = FromVar.StopTimeOut(FromNo)

@@ -325,10 +325,16 @@ Partial Friend Class MainForm
                         SGobj(.Dev_Env(DevListNo)) = New SHOT304GS
                         '２０１９．１１．０７　FINE507,FINE510追加　<<<
                         '２０２１．０３．１２　Beads追加　>>>
-                    Case M_BS302GS
+                    Case M_BS302GS, BS302, BS303, BS304
                         SGobj(.Dev_Env(DevListNo)) = New BS302GS
-                    Case M_BS304GS
+                    Case M_BS304GS, BS402, BS403, BS404
                         SGobj(.Dev_Env(DevListNo)) = New BS304GS
+                    Case PK1
+                        SGobj(.Dev_Env(DevListNo)) = New PKAID02
+                    Case FA1
+                        SGobj(.Dev_Env(DevListNo)) = New Mark202
+                    Case FB1
+                        SGobj(.Dev_Env(DevListNo)) = New GIP101
                         '２０２１．０３．１２　Beads追加　<<<
                 End Select
 

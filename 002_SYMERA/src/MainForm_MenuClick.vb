@@ -113,7 +113,7 @@ Partial Friend Class MainForm
                             Case "[Address]" : GPobj(gnum).Address = CShort(temp)
                             Case "[Index]" : GPobj(gnum).Index = CShort(temp)
                             Case "[Address2]" : GPobj(gnum).Address2 = CShort(temp)
-                            Case "[TimeOut]" : GPobj(gnum).TimeOut = CShort(temp)
+                            Case "[TimeOut]" : GPobj(gnum).TimeOut = CSng(temp)
                             Case "[EOI]" : GPobj(gnum).EOI = CBool(temp)
                             Case "[EOS]" : GPobj(gnum).EOS = CShort(temp)
                             Case "[Delimiter]"

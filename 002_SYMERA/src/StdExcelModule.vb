@@ -2515,16 +2515,16 @@ errExit:
         End If
     End Sub
     ''' <summary>
-    ''' Returns 1 when the book of FileName is open in xlApp, 0 when it is not open but the file
-    ''' exists, and 2 when the file is gone. BookName gets the book name, the file name without
-    ''' its folder, as Excel names the book.
+    ''' Returns 1 when the book of FileName (its full path) is open in xlApp, 0 when it is not open
+    ''' but the file exists, and 2 when the file is gone. BookName gets the book name, the file name
+    ''' without its folder, as Excel names the book.
     ''' </summary>
     Public Function Exl_CheckOpenBook(ByRef FileName As String, ByRef BookName As String) As Short
         Dim 対象 As Object
         On Error GoTo errExit
         BookName = Mid(FileName, System.Math.Max(InStrRev(FileName, "\"), InStrRev(FileName, "/")) + 1)
         For Each 対象 In xlApp.workbooks
-            If UCase(対象.Name) = UCase(BookName) Then
+            If UCase(対象.FullName) = UCase(FileName) Then
                 BookName = 対象.Name
                 Exl_CheckOpenBook = 1
                 Exit Function

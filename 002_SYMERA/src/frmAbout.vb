@@ -14,7 +14,7 @@ Friend Class frmAbout
 		End If
 		LabelTitle.Text = My.Application.Info.Title
 		With My.Application.Info.Version
-			LabelVersion.Text = IIf(Langage, "バージョン ", "Version ") & .Major & "." & .Minor & "." & .Build
+			LabelVersion.Text = IIf(Langage, "バージョン ", "Version ") & .Major & "." & .Minor & "." & .Revision
 		End With
 		LabelCopyright.Text = My.Application.Info.Copyright
 	End Sub

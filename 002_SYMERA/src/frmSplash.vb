@@ -10,7 +10,7 @@ Friend Class frmSplash
 	Private Sub frmSplash_Load(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles MyBase.Load
 		LabelTitle.Text = My.Application.Info.Title
 		With My.Application.Info.Version
-			LabelVersion.Text = IIf(Langage, "バージョン ", "Version ") & .Major & "." & .Minor & "." & .Build
+			LabelVersion.Text = IIf(Langage, "バージョン ", "Version ") & .Major & "." & .Minor & "." & .Revision
 		End With
 		Timer1.Enabled = True
 	End Sub

@@ -1562,6 +1562,16 @@ Namespace My.Resources
                 Return ResourceManager.GetString("str1063", resourceCulture)
             End Get
         End Property
+        Friend ReadOnly Property str1064() As String
+            Get
+                Return ResourceManager.GetString("str1064", resourceCulture)
+            End Get
+        End Property
+        Friend ReadOnly Property str1065() As String
+            Get
+                Return ResourceManager.GetString("str1065", resourceCulture)
+            End Get
+        End Property
         Friend ReadOnly Property str1069() As String
             Get
                 Return ResourceManager.GetString("str1069", resourceCulture)
