@@ -16,12 +16,6 @@ Public Class SGGPIB
     Private OpenFlg As Boolean
     Private Reply As String
 
-    Public ReadOnly Property ID() As Short
-        Get
-            Return Address
-        End Get
-    End Property
-
     Public ReadOnly Property IO_Open_State() As Boolean
         Get
             Return OpenFlg

@@ -30,12 +30,6 @@ Public Class SGRS232C
     Public IO_Read_DoEvents As Boolean = True
     Public IO_Read_Stop As Boolean
 
-    Public ReadOnly Property ID() As Short
-        Get
-            Return CommPort
-        End Get
-    End Property
-
     Public ReadOnly Property IO_Open_State() As Boolean
         Get
             Return RSobj IsNot Nothing AndAlso RSobj.IsOpen

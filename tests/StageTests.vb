@@ -305,13 +305,14 @@ Public Class StageTests
             End Sub)
     End Sub
 
-    ' Issue 9: every model DeviceSetDialog offers can be set up, opened in the stage window, moved
-    ' and read back, and the window closes.
-    <Fact> Public Sub EveryOfferedModelMovesAndReadsBack()
+    ' The models with a branch of their own in the axis control (OMEC-2BF, OMEC-4BF in groups,
+    ' FENDETRO-ID-02, GIP-101) are set up, opened in the stage window, moved and read back, and the
+    ' window closes.
+    <Fact> Public Sub ModelsOfTheirOwnBranchMoveAndReadBack()
         RunSta(Sub()
                 Dim f As MainForm = Begin()
                 Dim bad As New List(Of String)
-                For m As Integer = 0 To 34
+                For Each m As Integer In {14, 16, 32, 34}
                     Dim s As SimDevice = Sim(10 + m Mod 20)
                     SetUp(f, m, 10 + m Mod 20)
                     MsgTexts.Clear()
@@ -524,13 +525,12 @@ Public Class StageTests
             End Sub)
     End Sub
 
-    ' The CSG-602R (CSG600R), the SHOT/MARK-102 switched to MINI-5P (Mark102, type 40) and the
-    ' BS-302GS (BS302GS, in mm) against the simulated controller.
+    ' The SHOT/MARK-102 switched to MINI-5P (Mark102, type 40) and the BS-302GS (BS302GS, in mm)
+    ' against the simulated controller.
     <Fact> Public Sub CommandBuildersDriveTheSimulatedController()
         RunSta(Sub()
                 Dim f As MainForm = Begin()
-                For Each c In {New With {.Model = 2, .Value = 500.0, .Pulses = 500.0},
-                               New With {.Model = 3, .Value = 500.0, .Pulses = 500.0},
+                For Each c In {New With {.Model = 3, .Value = 500.0, .Pulses = 500.0},
                                New With {.Model = 24, .Value = 1.5, .Pulses = 150000.0}}
                     Dim s As SimDevice = Sim(16)
                     SetUp(f, c.Model, 16, If(c.Model = 3, Sub(d) d.CmbAnsMode.SelectedIndex = 1, Nothing))

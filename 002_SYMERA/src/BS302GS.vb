@@ -7,8 +7,8 @@ Option Explicit On
 Friend Class BS302GS
 
     ''' <summary>
-    ''' Every axis range check in this class uses this value, so 1 and 2 are the only single-axis
-    ''' numbers accepted.
+    ''' Every axis range check in this class uses this value: 2 here, so 1 and 2 are the single-axis
+    ''' numbers accepted, and 4 in BS304GS, which sets it to take 1 to 4.
     ''' </summary>
     Protected MaxAxis As Short = 2
     ''' <summary>

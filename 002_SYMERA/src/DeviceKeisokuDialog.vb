@@ -1,5 +1,3 @@
-Imports Microsoft.VisualBasic.Compatibility
-
 ''' <summary>
 ''' Settings of one measuring instrument (EnvKeisoku). The caller sets the properties, shows the
 ''' dialog modally and copies the properties back only when Answer is True, as with
@@ -31,10 +29,10 @@ Friend Class DeviceKeisokuDialog
 	Private Sub Set_Fontvalue()
 		On Error Resume Next
 		' &H80 is the GDI Shift-JIS character set, applied only when Japanese text is shown.
-		Me.Font = VB6.FontChangeGdiCharSet(Me.Font, CByte(&H80S))
+		Me.Font = Microsoft.VisualBasic.Compatibility.VB6.FontChangeGdiCharSet(Me.Font, CByte(&H80S))
 		Dim wTemp As System.Windows.Forms.Control
 		For Each wTemp In Me.Controls
-			wTemp.Font = VB6.FontChangeGdiCharSet(wTemp.Font, CByte(&H80S))
+			wTemp.Font = Microsoft.VisualBasic.Compatibility.VB6.FontChangeGdiCharSet(wTemp.Font, CByte(&H80S))
 		Next wTemp
 	End Sub
 
@@ -185,20 +183,20 @@ Friend Class DeviceKeisokuDialog
 
 		If Not Langage Then
 			Me.Text = "Measuring Instrument Settings"
-			FrameWrt.Text = "Measure command"
+			FrameWrt.Text = My.Resources.str168
 			FrameRead.Text = "Last reading"
-			LabelReadWait.Text = "Read wait (s)"
-			LabelDataDiv.Text = "Number of fields"
+			LabelReadWait.Text = My.Resources.str170
+			LabelDataDiv.Text = My.Resources.str171
 			LabelSep.Text = "Separator"
-			CheckEdit.Text = "Edit data"
-			LabelEditStart.Text = "Start position"
-			LabelEditLength.Text = "Length"
-			LabelRetryNum.Text = "Retries"
-			LabelRetryInterval.Text = "Retry interval (s)"
-			LabelDummyNum.Text = "Dummy readings"
-			FrameInterval.Text = "Interval"
-			OKButton.Text = "OK"
-			CancelButton_Renamed.Text = "Cancel"
+			CheckEdit.Text = My.Resources.str172
+			LabelEditStart.Text = My.Resources.str173
+			LabelEditLength.Text = My.Resources.str174
+			LabelRetryNum.Text = My.Resources.str175
+			LabelRetryInterval.Text = My.Resources.str176
+			LabelDummyNum.Text = My.Resources.str177
+			FrameInterval.Text = My.Resources.str136
+			OKButton.Text = My.Resources.str142
+			CancelButton_Renamed.Text = My.Resources.str144
 		End If
 
 		If Langage Then Call Set_Fontvalue()

@@ -17,7 +17,7 @@ Friend Class FrmMeasList
 		Dim Item As String
 		If Langage = False Then
 			Me.Text = "Select a meter"
-			CancelButton_Renamed.Text = "Cancel"
+			CancelButton_Renamed.Text = My.Resources.str144
 		End If
 		ListMeas.Items.Clear()
 		For i = 0 To UMTcnt - 1

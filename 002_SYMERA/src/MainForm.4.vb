@@ -519,6 +519,17 @@ Skip_COM_ENT_Close:
 
     End Sub
 
+    ' A terminal that closes frees its port's flag again; its Tag holds the port number.
+    Private Sub TermForm_FormClosed(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosedEventArgs)
+        If TypeOf eventSender Is RS232C_TerminalForm Then
+            RSTerm(eventSender.Tag) = False
+        ElseIf TypeOf eventSender Is GPIB_TerminalForm Then
+            GPTerm(eventSender.Tag) = False
+        Else
+            USBTerm(eventSender.Tag) = False
+        End If
+    End Sub
+
     Private Sub CommandTerm_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CommandTerm.Click
 
         ' All three terminal forms are created on every click, but at most one is shown.
@@ -542,15 +553,14 @@ Skip_COM_ENT_Close:
 
             'Terminal に通信オブジェクトを渡す
             'RS 232 or GP IB or USB
-            ' A terminal that closes frees its port's flag again.
-            Dim TermNo As Short = DeviceList.Dev_No(SelItem)
             If DeviceList.Dev_IF(SelItem) = 1 Then
                 ' One terminal per port. The flag is set before Show, and a second request gets
                 ' the already-open message.
                 If RSTerm(DeviceList.Dev_No(SelItem)) = False Then
                     RS232CTerm.Term_IOobj = RSobj(DeviceList.Dev_No(SelItem))
                     RSTerm(DeviceList.Dev_No(SelItem)) = True
-                    AddHandler RS232CTerm.FormClosed, Sub() RSTerm(TermNo) = False
+                    RS232CTerm.Tag = DeviceList.Dev_No(SelItem)
+                    AddHandler RS232CTerm.FormClosed, AddressOf TermForm_FormClosed
                     RS232CTerm.Show()
                 Else
                     Err_Flg = True
@@ -559,7 +569,8 @@ Skip_COM_ENT_Close:
                 If GPTerm(DeviceList.Dev_No(SelItem)) = False Then
                     GPIBTerm.Term_IOobj = GPobj(DeviceList.Dev_No(SelItem))
                     GPTerm(DeviceList.Dev_No(SelItem)) = True
-                    AddHandler GPIBTerm.FormClosed, Sub() GPTerm(TermNo) = False
+                    GPIBTerm.Tag = DeviceList.Dev_No(SelItem)
+                    AddHandler GPIBTerm.FormClosed, AddressOf TermForm_FormClosed
                     GPIBTerm.Show()
                 Else
                     Err_Flg = True
@@ -568,7 +579,8 @@ Skip_COM_ENT_Close:
                 If USBTerm(DeviceList.Dev_No(SelItem)) = False Then
                     USBTermForm.Term_IOobj = USBobj(DeviceList.Dev_No(SelItem))
                     USBTerm(DeviceList.Dev_No(SelItem)) = True
-                    AddHandler USBTermForm.FormClosed, Sub() USBTerm(TermNo) = False
+                    USBTermForm.Tag = DeviceList.Dev_No(SelItem)
+                    AddHandler USBTermForm.FormClosed, AddressOf TermForm_FormClosed
                     USBTermForm.Show()
                 Else
                     Err_Flg = True

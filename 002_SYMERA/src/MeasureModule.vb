@@ -1817,7 +1817,11 @@ Err_Exit:
         End If
         ' CellPos counts the text columns written, the time column included, so that column n
         ' is padded to end at Text_SpaceNum * n.
-        CellPos = If(Time_Write, 1S, 0S)
+        If Time_Write Then
+            CellPos = 1
+        Else
+            CellPos = 0
+        End If
         For Cnt1 = 1 To ExeProc(2).Exe_Cnt
             ' Checked once per device. WorkData holds CellCnt cells, numbered 0 to CellCnt - 1.
             If Cnt > (CellCnt - 1) Then

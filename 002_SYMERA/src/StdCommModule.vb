@@ -74,20 +74,18 @@ Module StdCommModule
 		If IOobj Is Nothing Then Exit Sub
 
 		' A port that fails to open or close is recorded as it stands.
-		Try
-			If State = C_COMM_OPEN_STATE Then
-				If IOobj.IO_Open_State = False Then
-					If DevIF = 3 And USB_Success_Flg = False Then
-						USB_Success_Flg = USBobj(0).Driver_Connect(MainForm_hWnd)
-					End If
-					If DevIF <> 3 Or USB_Success_Flg Then IOobj.SGIOOpen()
+		On Error Resume Next
+		If State = C_COMM_OPEN_STATE Then
+			If IOobj.IO_Open_State = False Then
+				If DevIF = 3 And USB_Success_Flg = False Then
+					USB_Success_Flg = USBobj(0).Driver_Connect(MainForm_hWnd)
 				End If
-			ElseIf IOobj.IO_Open_State = True Then
-				IOobj.SGIOClose()
-				IOobj.IO_Read_DoEvents = True
+				If DevIF <> 3 Or USB_Success_Flg Then IOobj.SGIOOpen()
 			End If
-		Catch
-		End Try
+		ElseIf IOobj.IO_Open_State = True Then
+			IOobj.SGIOClose()
+		End If
+		On Error GoTo 0
 
 		If IOobj.IO_Open_State = True Then
 			NewState = C_COMM_OPEN_STATE
