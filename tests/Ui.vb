@@ -15,6 +15,9 @@ Public Module Ui
         Dim err As Exception = Nothing
         MsgTexts.Clear()
         MsgAnswer = ""
+        ' Mono's file dialog falls back to the desktop folder when the last folder it used is gone
+        ' (a test's temporary folder), and an open dialog then refuses any file if that folder is missing.
+        IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop, Environment.SpecialFolderOption.DoNotVerify))
         Dim t As New Thread(Sub()
                                 Dim tm As New System.Windows.Forms.Timer With {.Interval = 50}
                                 AddHandler tm.Tick, AddressOf AnswerMsgBox
