@@ -31,6 +31,7 @@ Public Class Form4
             _usb.TimeOut = fr.TimeOut
             _usb.Delimiter = fr.Delimiter
         End If
+        fr.Dispose()
     End Sub
 
     Private Sub Button4_Click(sender As Object, e As EventArgs) Handles Button4.Click
