@@ -1764,14 +1764,14 @@ COMPLETION:
 
         level = ""
 
-        ' Types 12, 13, 14, 31, 32, 33 and 34 skip the guard. For these types the wait loops call
+        ' Types 12, 13, 14, 31, 32, 33, 34 and 62 to 70 skip the guard. For these types the wait loops call
         ' StopStage while the outer command still holds Acc_Flg, so the guard would refuse the
         ' stop. On exit the flag is cleared regardless of who set it.
         If (MarkType <> 12) And (MarkType <> 13) And (MarkType <> 14) And
         (MarkType <> 33) And
         (MarkType <> 31) And
         (MarkType <> 32) And
-        (MarkType <> 34) Then
+        (MarkType <> 34) And ((MarkType < 62) Or (MarkType > 70)) Then
 
 
             If Check_2Acc() = False Then
@@ -2363,10 +2363,10 @@ COMPLETION:
         End If
         level2 = level
         Dim num As Double
-        num = CDbl(level2)
-        If IsNumeric(num) = False Then
+        If IsNumeric(level2) = False Then
             GoTo Err_
         End If
+        num = CDbl(level2)
 
         Acc_Flg = False '2重アクセスOK
 
