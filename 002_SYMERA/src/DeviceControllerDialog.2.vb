@@ -419,7 +419,7 @@ Partial Friend Class DeviceControllerDialog
             SpeedCnvFrom102To5P = Speed1 & Speed2
             Exit Function
         End If
-        rspd = VB.Mid(Speed1, pos1 + 1, pos2 - pos1 + 1)
+        rspd = VB.Mid(Speed1, pos1 + 1, pos2 - pos1 - 1)
         ' tdrv1 is everything after the "R" to the end of Speed1.
         tdrv1 = VB.Mid(Speed1, pos2 + 1, Len(Speed1) - pos2)
 
