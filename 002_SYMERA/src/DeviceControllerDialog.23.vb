@@ -5,7 +5,6 @@ Partial Class DeviceControllerDialog
     Public Class BorderBottomNone
         Inherits DataGridViewTextBoxCell
         Protected Overrides Sub PaintBorder(ByVal graphics As Graphics, ByVal clipBounds As Rectangle, ByVal bounds As Rectangle, ByVal cellStyle As DataGridViewCellStyle, ByVal advancedBorderStyle As DataGridViewAdvancedBorderStyle)
-            MyBase.PaintBorder(graphics, clipBounds, bounds, cellStyle, advancedBorderStyle)
             advancedBorderStyle.Bottom = DataGridViewAdvancedCellBorderStyle.None
             MyBase.PaintBorder(graphics, clipBounds, bounds, cellStyle, advancedBorderStyle)
         End Sub
