@@ -193,6 +193,7 @@ Partial Friend Class DeviceControllerDialog
 			GraphicAxisCtl.AreaBackColor(EnvNum) = frmGrAxisSet.AreaBackColor
 		End If
 		'UPGRADE_NOTE: オブジェクト frmGrAxisSet を破棄しました。 詳細については、'ms-help://MS.VSCC.v90/dv_commoner/local/redirect.htm?keyword="6E35BFF6-CD74-4B09-9689-3E1A43DF8969"' をクリックしてください。
+		frmGrAxisSet.Dispose()
 		frmGrAxisSet = Nothing
 		
 	End Sub
