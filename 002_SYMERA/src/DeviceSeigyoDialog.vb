@@ -137,10 +137,9 @@ Friend Class DeviceSeigyoDialog
 	Private Sub TextWaitTime_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TextWaitTime.Validating
 		Dim Cancel As Boolean = eventArgs.Cancel
 
-		' Or evaluates every operand. Val returns 0 for text it cannot read, so bad input fails
-		' IsNumeric without an error. IsNumeric accepts decimals: "12.5" passes and CShort rounds
-		' it to even, giving 12.
-		If Not IsNumeric(TextWaitTime.Text) Or Val(TextWaitTime.Text) < 0 Or Val(TextWaitTime.Text) > 9999 Then
+		' OrElse stops at the first true operand, so CDbl only reads text that passed IsNumeric.
+		' IsNumeric accepts decimals: "12.5" passes and CShort rounds it to even, giving 12.
+		If Not IsNumeric(TextWaitTime.Text) OrElse CDbl(TextWaitTime.Text) < 0 OrElse CDbl(TextWaitTime.Text) > 9999 Then
 			If Langage Then
 				MsgBox("待機時間" & " = " & "0 - 9999", MsgBoxStyle.Critical, My.Application.Info.Title)
 			Else
@@ -159,7 +158,7 @@ Friend Class DeviceSeigyoDialog
 	Private Sub TextInterval_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TextInterval.Validating
 		Dim Cancel As Boolean = eventArgs.Cancel
 
-		If Not IsNumeric(TextInterval.Text) Or Val(TextInterval.Text) < 0 Or Val(TextInterval.Text) > 9999 Then
+		If Not IsNumeric(TextInterval.Text) OrElse CDbl(TextInterval.Text) < 0 OrElse CDbl(TextInterval.Text) > 9999 Then
 			If Langage Then
 				MsgBox("ｲﾝﾀｰﾊﾞﾙ" & " = " & "0 - 9999", MsgBoxStyle.Critical, My.Application.Info.Title)
 			Else
