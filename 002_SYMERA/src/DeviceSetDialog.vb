@@ -290,6 +290,9 @@ Friend Class DeviceSetDialog
             End If
             '2012/07/02 USB通信に対応----------------------------------------------------------------ここまで
         End If
+        RSdlg.Dispose()
+        GPdlg.Dispose()
+        USBdlg.Dispose()
 
     End Sub
 	
