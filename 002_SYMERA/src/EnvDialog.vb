@@ -293,7 +293,7 @@ Friend Class EnvDialog
 
         ' Both IsNumeric and the range 0 to 99 must hold, e.g. "7" is stored as 7, while "-1" and
         ' "ab" are rejected.
-        If Not IsNumeric(TextSpace.Text) Or Val(TextSpace.Text) < 0 Or Val(TextSpace.Text) > 99 Then
+        If Not IsNumeric(TextSpace.Text) OrElse CDbl(TextSpace.Text) < 0 OrElse CDbl(TextSpace.Text) > 99 Then
             '\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\\
             If Langage = True Then
                 MsgBox("ｽﾍﾟｰｽ = 0 - 99", MsgBoxStyle.Critical + MsgBoxStyle.OKOnly, My.Application.Info.Title)
