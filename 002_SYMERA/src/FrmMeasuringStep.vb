@@ -104,6 +104,7 @@ MARKEND2:
 		
 ERR_HANDLER: 
 		Exl_Error(ErrMsg & vbCrLf & vbCrLf & "(CmdMark_Click " & Err.Number & " " & Err.Description & ")")
+		Call SetButton()
 	End Sub
 	
 	Private Sub CmdNext_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles CmdNext.Click
