@@ -215,8 +215,8 @@ Friend Class GraphicAxisCtlSettingsForm
 
         For Index = 0 To 2
             Axis(Index) = WkAxisList(CmbAxis(Index).SelectedIndex)
-            ' Val reads digits with "." as the decimal separator whatever the user's culture is.
-            Area(Index) = Val(TxtArea(Index).Text)
+            ' CDbl reads the text with the user's culture, the same way IsNumeric checked it.
+            Area(Index) = CDbl(TxtArea(Index).Text)
         Next Index
         ' Position 0 is "+" and gives True. Only the first combo of each pair is stored;
         ' CheckInput has already made the second one its opposite.
@@ -241,13 +241,13 @@ Friend Class GraphicAxisCtlSettingsForm
         Else
             Grid = True
         End If
-        GridInterval = Val(TxtGrid.Text)
+        GridInterval = CDbl(TxtGrid.Text)
         If OptSnap(0).Checked = True Then
             Snap = False
         Else
             Snap = True
         End If
-        MemoryNum = CShort(Val(TxtMemoryNum.Text))
+        MemoryNum = CShort(TxtMemoryNum.Text)
         ' Answer is set only after every property is written, so True always comes with a complete
         ' set.
         Answer = True
@@ -396,8 +396,8 @@ Friend Class GraphicAxisCtlSettingsForm
         Dim Cancel As Boolean = eventArgs.Cancel
         Dim Index As Short = TxtArea.GetIndex(eventSender)
 
-        ' IsNumeric comes first because Val reads only a leading number; "12abc" would pass the
-        ' range test as 12.
+        ' IsNumeric comes first because CDbl cannot read text such as "12abc" and the range test
+        ' needs a number.
         If Not IsNumeric(TxtArea(Index).Text) Then
             If Langage = True Then
                 MsgBox("表示範囲:0より大きく100000000より小さい値", MsgBoxStyle.Critical, My.Application.Info.Title)
@@ -405,7 +405,7 @@ Friend Class GraphicAxisCtlSettingsForm
                 MsgBox(My.Resources.str601 & " : Larger than 0 and smaller than 100000000", MsgBoxStyle.Critical, My.Application.Info.Title)
             End If
             Cancel = True
-        ElseIf Val(TxtArea(Index).Text) <= 0 Or Val(TxtArea(Index).Text) >= 100000000 Then
+        ElseIf CDbl(TxtArea(Index).Text) <= 0 Or CDbl(TxtArea(Index).Text) >= 100000000 Then
             If Langage = True Then
                 MsgBox("表示範囲:0より大きく100000000より小さい値", MsgBoxStyle.Critical, My.Application.Info.Title)
             Else
@@ -428,7 +428,7 @@ Friend Class GraphicAxisCtlSettingsForm
                 MsgBox(My.Resources.str271 & " : 0 or more", MsgBoxStyle.Critical, My.Application.Info.Title)
             End If
             Cancel = True
-        ElseIf Val(TxtGrid.Text) < 0 Then
+        ElseIf CDbl(TxtGrid.Text) < 0 Then
             If Langage = True Then
                 MsgBox("グリッド間隔:0以上", MsgBoxStyle.Critical, My.Application.Info.Title)
             Else
@@ -450,7 +450,7 @@ Friend Class GraphicAxisCtlSettingsForm
                 MsgBox(My.Resources.str610 & " 10->1000", MsgBoxStyle.Critical, My.Application.Info.Title)
             End If
             Cancel = True
-        ElseIf Val(TxtMemoryNum.Text) < 10 Or Val(TxtMemoryNum.Text) > 1000 Then
+        ElseIf CDbl(TxtMemoryNum.Text) < 10 Or CDbl(TxtMemoryNum.Text) > 1000 Then
             If Langage = True Then
                 MsgBox("位置記録最大数:10～1000", MsgBoxStyle.Critical, My.Application.Info.Title)
             Else
@@ -535,18 +535,18 @@ Friend Class GraphicAxisCtlSettingsForm
             ' MaxLenth ends up as the smallest of the three display ranges, and the grid interval
             ' must lie between a tenth of it and all of it. For example, ranges 10000, 20000 and
             ' 20000 allow an interval of 1000 to 10000. This runs even when grid lines are off.
-            MaxLenth = Val(TxtArea(0).Text)
-            If Val(TxtArea(1).Text) < MaxLenth Then MaxLenth = Val(TxtArea(1).Text)
-            If Val(TxtArea(2).Text) < MaxLenth Then MaxLenth = Val(TxtArea(2).Text)
+            MaxLenth = CDbl(TxtArea(0).Text)
+            If CDbl(TxtArea(1).Text) < MaxLenth Then MaxLenth = CDbl(TxtArea(1).Text)
+            If CDbl(TxtArea(2).Text) < MaxLenth Then MaxLenth = CDbl(TxtArea(2).Text)
             MinLenth = MaxLenth / 10
-            If (Val(TxtGrid.Text) < MinLenth) Then
+            If (CDbl(TxtGrid.Text) < MinLenth) Then
                 If Langage = True Then
                     MsgBox("グリッド間隔エラー (" & MinLenth & "～" & MaxLenth & ")", MsgBoxStyle.Critical, My.Application.Info.Title)
                 Else
                     MsgBox("Grid Interval error. (" & MinLenth & "->" & MaxLenth & ")", MsgBoxStyle.Critical, My.Application.Info.Title)
                 End If
                 CheckInput = False
-            ElseIf (Val(TxtGrid.Text) > MaxLenth) Then
+            ElseIf (CDbl(TxtGrid.Text) > MaxLenth) Then
                 If Langage = True Then
                     MsgBox("グリッド間隔エラー (" & MinLenth & "～" & MaxLenth & ")", MsgBoxStyle.Critical, My.Application.Info.Title)
                 Else
