@@ -245,6 +245,7 @@ Partial Friend Class MainForm
         Else
             nStart = nStart - 1
             sString = Mid(sCommand2, nStart, Len(sCommand2) - (nStart - 1))
+            If InStr(sString, """") <> 0 Then sString = VB.Left(sString, InStr(sString, """") - 1)
         End If
 
         ' Set just before the test, so the protection check always runs. If it fails, the form
@@ -457,8 +458,10 @@ Partial Friend Class MainForm
         If AutoRunFlg = True Then
             KeisokuType = 1
             ComboFuncMain.SelectedIndex = 1
-            SSTab1.SelectedIndex = 1
-            StartMes.PerformClick()
+            If KeisokuType = 1 Then
+                SSTab1.SelectedIndex = 1
+                StartMes.PerformClick()
+            End If
         End If
 
         Exit Sub
