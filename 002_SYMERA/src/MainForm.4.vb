@@ -79,6 +79,13 @@ Partial Friend Class MainForm
             End If
         Next
 
+        For i = 1 To ListView1.Items.Count
+            If DeviceList.Dev_State(i) = 1 And DeviceList.Dev_IF(i) = 3 Then
+                USBobj(DeviceList.Dev_No(i)).SGIOClose()
+                Set_Comm_State(DeviceList.Dev_IF(i), DeviceList.Dev_No(i), 0)
+            End If
+        Next
+
         '登録機器を表示しているListViewを全てクリア
         For i = 1 To ListView1.Items.Count
             ' A VB For evaluates its limit once, so this removes the original count of items by
@@ -623,9 +630,14 @@ Skip_COM_ENT_Close:
     End Sub
 
     Private Sub ListView1_ItemSelectionChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ListViewItemSelectionChangedEventArgs) Handles ListView1.ItemSelectionChanged
-        ' ItemSelectionChanged fires on deselection as well as selection, so SelItem holds the
-        ' last row whose selection state changed. For example, clicking row 3 after row 1 gives 3.
-        SelItem = e.ItemIndex + 1
+        ' ItemSelectionChanged fires on deselection as well as selection. SelItem holds the last
+        ' selected row and is cleared when that row is deselected. For example, clicking row 3
+        ' after row 1 gives 3.
+        If e.IsSelected Then
+            SelItem = e.ItemIndex + 1
+        ElseIf SelItem = e.ItemIndex + 1 Then
+            SelItem = 0
+        End If
     End Sub
 
     Private Sub ListView1_DoubleClick(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles ListView1.DoubleClick
