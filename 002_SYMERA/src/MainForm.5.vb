@@ -803,10 +803,14 @@ Partial Friend Class MainForm
     End Sub
 
     Private Sub ListViewUse_ItemSelectionChanged(ByVal sender As System.Object, ByVal e As System.Windows.Forms.ListViewItemSelectionChangedEventArgs) Handles ListViewUse.ItemSelectionChanged
-        ' This event is also raised when an item is deselected, and SelItem2 takes that item's
-        ' 1-based number either way.
-        SelItem2 = e.ItemIndex + 1
-        Call Chg_ListViewUse()
+        ' This event is also raised when an item is deselected. SelItem2 takes the item's 1-based
+        ' number when it is selected, and 0 when the item it holds is deselected.
+        If e.IsSelected Then
+            SelItem2 = e.ItemIndex + 1
+            Call Chg_ListViewUse()
+        ElseIf SelItem2 = e.ItemIndex + 1 Then
+            SelItem2 = 0
+        End If
     End Sub
 
     ''' <summary>
@@ -848,6 +852,8 @@ Partial Friend Class MainForm
                 '２０２１．１２．０７　Excel追加<<<
                 ' 参照ファイルボタンと参照ファイル選択領域を有効にする
                 CommandRefFile.Enabled = True
+
+                TextFile.Enabled = True
 
                 'ファイル名の保持
                 OutputFile = ""
