@@ -37,7 +37,7 @@ Class Mark102
 
         If Axis = 0 Then
             '全軸
-            ReturnOrigin = "H:W" & GetAxisDir2(Dir_Renamed)
+            ReturnOrigin = "H:W" & GetAxisDir2(Dir_Renamed) & GetAxisDir2(Dir_Renamed)
         ElseIf Axis >= 1 And Axis <= MaxAxis Then
             '１軸
             ReturnOrigin = "H:" & Axis & GetAxisDir2(Dir_Renamed)
