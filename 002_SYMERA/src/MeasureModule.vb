@@ -523,6 +523,7 @@ Module MeasureModule
 					End If
 				Else
 					Exe_Mesure = False
+					Mark_Ret = -2
 					Exit For
 				End If
 				
@@ -939,9 +940,9 @@ Module MeasureModule
     ''' <summary>
     ''' Sends Wrt_Str and reads the reply. The reading is taken Dummy_Num + 1 times, and each
     ''' reading is tried up to Retry_Num + 1 times until it succeeds. Example: Dummy_Num 2 and
-    ''' Retry_Num 1 give three readings of up to two attempts each. Red_Str keeps the last delimited
-    ''' reply, so earlier readings are discarded. The result reflects only the final attempt, and a
-    ''' stop request returns True.
+    ''' Retry_Num 1 give three readings of up to two attempts each. Red_Str keeps the last reply,
+    ''' cut at the delimiter, so earlier readings are discarded. The result reflects only the final
+    ''' attempt, and a stop request returns True.
     ''' </summary>
     Public Function Exe_Keisoku(ByRef IF_IO As Object, ByRef EnvNum As Short) As Boolean
 		
@@ -992,9 +993,9 @@ Module MeasureModule
                     Else
                         Ret = True
                     End If
-                    ' Red_Str is set only when a delimiter is configured and found in the reply.
-                    ' Otherwise it keeps whatever an earlier reading in this call stored, or stays
-                    ' empty.
+                    ' Red_Str takes the reply, cut at the delimiter when one is configured and found.
+                    ' After a failed read it keeps whatever an earlier reading in this call stored, or
+                    ' stays empty.
                     If IF_IO.Delimiter <> "" Then
                         SepPos = InStr(1, IFwkstr, IF_IO.Delimiter)
                         If SepPos <> 0 Then
@@ -1002,6 +1003,7 @@ Module MeasureModule
                             EnvKeisoku.Red_Str(EnvNum) = IFwkstr
                         End If
                     End If
+                    If Ret = True Then EnvKeisoku.Red_Str(EnvNum) = IFwkstr
                 End If
                 ' The pause between failed attempts is skipped when no interval or no retries are
                 ' configured, and ends early on a stop request.
