@@ -338,10 +338,10 @@ Partial Friend Class AxisCtlForm
 		End If
 		
 		
-		' Or does not short-circuit, so Val also runs on non-numeric text and returns its leading
-		' number or 0 without throwing. A value passes when its magnitude is at most Wk. For
-		' Mark_Type 4 the range is -2097150 to 2097150.
-		If IsNumeric(TextPulse(Index).Text) = False Or Math.Abs(Val(TextPulse.Item(Index).Text)) > Wk Then
+		' OrElse stops at the first true operand, so CDbl only reads text that passed IsNumeric.
+		' A value passes when its magnitude is at most Wk. For Mark_Type 4 the range is -2097150
+		' to 2097150.
+		If IsNumeric(TextPulse(Index).Text) = False OrElse Math.Abs(CDbl(TextPulse.Item(Index).Text)) > Wk Then
 			If Langage = True Then '0717
 				strMessage = "入力エラー。" & CStr(- 1 * Wk) & "～" & CStr(Wk)
 			Else
@@ -363,7 +363,7 @@ Partial Friend Class AxisCtlForm
 		Dim Index As Short = TextStep.GetIndex(eventSender)
 		' Fractional input inside 1 to 12000 passes this test and is rounded by CInt. For example,
 		' 2.5 becomes 2 and 1.5 becomes 2.
-		If IsNumeric(TextStep(Index).Text) = False Or Val(TextStep(Index).Text) > 12000 Or Val(TextStep(Index).Text) < 1 Then
+		If IsNumeric(TextStep(Index).Text) = False OrElse CDbl(TextStep(Index).Text) > 12000 OrElse CDbl(TextStep(Index).Text) < 1 Then
 			If Langage = True Then '0717
 				MsgBox("入力エラー。1～12000", MsgBoxStyle.Critical, My.Application.Info.Title)
 			Else

@@ -120,7 +120,7 @@ L0:
         With Me.TextInterval
             ' The range 0 to 9999 is inclusive; setting Cancel keeps focus in the box until the
             ' value is accepted.
-            If Not IsNumeric(.Text) Or Val(.Text) < 0 Or Val(.Text) > 9999 Then
+            If Not IsNumeric(.Text) OrElse CDbl(.Text) < 0 OrElse CDbl(.Text) > 9999 Then
                 ' Langage picks the hard-coded Japanese message; otherwise the resource text is
                 ' used.
                 If Langage Then

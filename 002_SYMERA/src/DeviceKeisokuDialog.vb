@@ -230,7 +230,7 @@ Friend Class DeviceKeisokuDialog
 		Dim Caption As String
 
 		If Box Is TextEditStart Then Low = 1
-		If Not IsNumeric(Box.Text) OrElse Val(Box.Text) <> Int(Val(Box.Text)) OrElse Val(Box.Text) < Low OrElse Val(Box.Text) > 9999 Then
+		If Not IsNumeric(Box.Text) OrElse CDbl(Box.Text) <> Int(CDbl(Box.Text)) OrElse CDbl(Box.Text) < Low OrElse CDbl(Box.Text) > 9999 Then
 			If Box Is TextInterval Then
 				Caption = FrameInterval.Text
 			Else

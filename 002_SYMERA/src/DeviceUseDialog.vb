@@ -87,7 +87,7 @@ Friend Class DeviceUseDialog
     ''' </summary>
     Private Sub TextInterval_Validating(ByVal eventSender As System.Object, ByVal eventArgs As System.ComponentModel.CancelEventArgs) Handles TextInterval.Validating
         Dim Cancel As Boolean = eventArgs.Cancel
-        If Not IsNumeric(TextInterval.Text) Or Val(TextInterval.Text) < 0 Or Val(TextInterval.Text) > 9999 Then
+        If Not IsNumeric(TextInterval.Text) OrElse CDbl(TextInterval.Text) < 0 OrElse CDbl(TextInterval.Text) > 9999 Then
             If Langage Then
                 MsgBox("ｲﾝﾀｰﾊﾞﾙ = 0 - 9999", MsgBoxStyle.Critical, My.Application.Info.Title)
             Else

@@ -184,7 +184,7 @@ Partial Friend Class MainForm
         If ComboFunc.SelectedIndex = 0 Then
             ' Only mode index 0 takes a repeat count, limited to 1 to 999. A decimal such as 12.6
             ' passes this test and is rounded by CShort, here to 13.
-            If Not IsNumeric(TextCnt.Text) Or Val(TextCnt.Text) < 1 Or Val(TextCnt.Text) > 999 Then
+            If Not IsNumeric(TextCnt.Text) OrElse CDbl(TextCnt.Text) < 1 OrElse CDbl(TextCnt.Text) > 999 Then
                 If Langage Then
                     MsgBox("回数 = 1 ～ 999", MsgBoxStyle.Critical, My.Application.Info.Title)
                 Else
