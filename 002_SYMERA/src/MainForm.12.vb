@@ -200,6 +200,7 @@ Partial Friend Class MainForm
 		Select Case KeyCode
 			Case Keys.Delete, Keys.Back, Keys.Insert
 				KeyCode = 0
+				eventArgs.SuppressKeyPress = True
 		End Select
 	End Sub
 
