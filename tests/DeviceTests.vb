@@ -268,6 +268,10 @@ Public Class DeviceTests
             Configure(f, row, Sub(d)
                 OnOpen(Of DeviceSeigyoDialog)(Sub(c)
                     c.TextSeigyo.Text = "OUT 1"
+                    ' A wait typed with a thousands separator is read whole and refused.
+                    c.TextWaitTime.Text = "99,999"
+                    Click(c.OKButton)
+                    Assert.Equal({"Wait Time = 0 - 9999"}, MsgTexts)
                     c.TextWaitTime.Text = "5"
                     Click(c.OKButton)
                 End Sub)
@@ -421,6 +425,11 @@ Public Class DeviceTests
             AddUsbController(f, 1)
             AddDevice(f, 2)
             ExeProc(2).Exe_Cnt = 1 : ExeProc(2).Exe_Tbl(1) = 2
+            ' A row selected and deselected again is not deleted.
+            SelectRow(f, 1)
+            f.ListView1.Items(0).Selected = False
+            Click(f.CommandDel)
+            Assert.Equal(2, f.ListView1.Items.Count)
             SelectRow(f, 1)
             Click(f.CommandDel)
             Assert.False(USBobj(1).IO_Open_State)
@@ -450,6 +459,10 @@ Public Class DeviceTests
             Assert.Equal(0S, DeviceList.Dev_kind(1))
             Assert.False(EnvController.Enable(1) Or EnvSeigyo.Enable(1))
             Assert.Equal(1S, AddDevice(f, 1))
+            ' A connected USB controller's port is closed as well.
+            AddUsbController(f, 1)
+            Click(f.CommandClear)
+            Assert.False(USBobj(1).IO_Open_State)
         End Sub)
     End Sub
 

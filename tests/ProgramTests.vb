@@ -323,8 +323,11 @@ Public Class ProgramTests
                    Assert.Equal(reads + 3, SimBus.Device("GPIB5").Reads)
                    Assert.Matches("^[0-9]+\.[0-9]{3}$", EnvKeisoku.Red_Str(inst))
                    Return_Org = False
+                   ' A port without a delimiter still gives the reading.
+                   GPobj(5).Delimiter = ""
                    Assert.True(Exe_StartEnd(1))
                    Assert.Equal(2000.0, SimBus.Device("USB1").Pos(1))
+                   Assert.Matches("^-?[0-9]+\.[0-9]{3}$", EnvKeisoku.Red_Str(inst))
                    EnvSeigyo.Red_Str(unit) = "DONE"
                    Assert.False(Exe_StartEnd(1))
                    GPobj(5).SGIOClose()

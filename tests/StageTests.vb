@@ -226,6 +226,7 @@ Public Class StageTests
                 ' A refused amount leaves the last good one in use.
                 Assert.False(Enter(a, a.TextPulse(0), "10000000", "TextPulse_Validating"))
                 Assert.Equal({"Input error. -9999999 -> 9999999"}, MsgTexts)
+                Assert.False(Enter(a, a.TextPulse(0), "10,000,000", "TextPulse_Validating"))
                 Click(a.pRRButton(0))
                 Click(a.pRRButton(0))
                 Assert.Equal({-300.0, -300.0}, {s.Pos(1), Val(a.TextCurrentPos(0).Text)})
@@ -537,6 +538,7 @@ Public Class StageTests
                     Dim env As Short = DeviceList.Dev_Env(1)
                     Dim x As AxisCtlClass = MarkCtl(env, 0)
                     If c.Model = 3 Then Assert.Equal(40S, CShort(SGobj(env).MarkType))
+                    If c.Model = 3 Then Assert.Equal("H:W++", SGobj(env).ReturnOrigin(0S))
                     Assert.True(x.SetSpeed(100, 1000, 20))
                     Assert.True(x.Move(c.Value))
                     Assert.Equal(c.Pulses, s.Pos(1))
@@ -549,6 +551,12 @@ Public Class StageTests
                     Assert.True(x.ReturnOrigin())
                     Assert.Equal(0.0, s.Pos(1))
                 Next
+                ' The BS-302GS is stopped by a stop raised while a move holds the access guard.
+                SimBus.Device("GPIB16").Answer("J:1+")
+                SetField(MarkCtl(DeviceList.Dev_Env(1), 0), "Acc_Flg", True)
+                MarkCtl(DeviceList.Dev_Env(1), 0).Move_Stop_Flg = True
+                Assert.True(MarkCtl(DeviceList.Dev_Env(1), 0).Wait_Stop())
+                Assert.Equal("R", SimBus.Device("GPIB16").Answer("!:"))
             End Sub)
     End Sub
 
