@@ -1,4 +1,4 @@
-' SYMERA tab 0 "device registration" and the device set-up dialogs (jobs 17-34), against the
+' SYMERA tab 0 "device registration" and the device set-up dialogs, against the
 ' simulated devices.
 Imports SYMERA
 Imports sigma_usb32lib
@@ -60,7 +60,7 @@ Public Class DeviceTests
         Return row
     End Function
 
-    ' Job 17 measurement style.
+    ' Measurement style.
     <Fact> Public Sub MeasurementStyleShowsItsTab()
         RunSta(Sub()
             Dim f As MainForm = Start()
@@ -76,7 +76,7 @@ Public Class DeviceTests
         End Sub)
     End Sub
 
-    ' Job 18 add a device.
+    ' Add a device.
     <Fact> Public Sub AddDeviceGivesUnknownRowAndClaimsSlots()
         RunSta(Sub()
             Dim f As MainForm = Start()
@@ -95,7 +95,7 @@ Public Class DeviceTests
         End Sub)
     End Sub
 
-    ' Job 24 controller model.
+    ' Controller model.
     <Fact> Public Sub ModelChoiceSetsInterfacesAndDefaults()
         RunSta(Sub()
             Dim f As MainForm = Start()
@@ -115,7 +115,7 @@ Public Class DeviceTests
         End Sub)
     End Sub
 
-    ' Job 25 interface, port and link state.
+    ' Interface, port and link state.
     <Fact> Public Sub PortChoiceShowsLinkState()
         RunSta(Sub()
             Dim f As MainForm = Start()
@@ -138,7 +138,7 @@ Public Class DeviceTests
         End Sub)
     End Sub
 
-    ' Job 26 communication settings.
+    ' Communication settings.
     <Fact> Public Sub CommSettingsAreKeptOnOKOnly()
         RunSta(Sub()
             Dim f As MainForm = Start()
@@ -181,7 +181,7 @@ Public Class DeviceTests
         End Sub)
     End Sub
 
-    ' Job 27, 30, 32 action settings of a controller, screen type.
+    ' Action settings of a controller, screen type.
     <Fact> Public Sub ControllerSettingsAreCopiedOnOKOnly()
         RunSta(Sub()
             Dim f As MainForm = Start()
@@ -234,7 +234,7 @@ Public Class DeviceTests
         End Sub)
     End Sub
 
-    ' Job 31 graphic settings.
+    ' Graphic settings.
     <Fact> Public Sub GraphicSettingsAreStoredOnOK()
         RunSta(Sub()
             Dim f As MainForm = Start()
@@ -260,7 +260,7 @@ Public Class DeviceTests
         End Sub)
     End Sub
 
-    ' Job 33 control-unit settings.
+    ' Control-unit settings.
     <Fact> Public Sub ControlUnitSettingsAreCopiedOnOK()
         RunSta(Sub()
             Dim f As MainForm = Start()
@@ -288,7 +288,7 @@ Public Class DeviceTests
         End Sub)
     End Sub
 
-    ' Job 34 instrument settings.
+    ' Instrument settings.
     <Fact> Public Sub InstrumentSettingsAreCopiedOnOK()
         RunSta(Sub()
             Dim f As MainForm = Start()
@@ -312,7 +312,7 @@ Public Class DeviceTests
         End Sub)
     End Sub
 
-    ' Job 28 communication test.
+    ' Communication test.
     <Fact> Public Sub CommTestChecksRepliesAndDisconnects()
         RunSta(Sub()
             Dim f As MainForm = Start()
@@ -361,7 +361,7 @@ Public Class DeviceTests
         End Sub)
     End Sub
 
-    ' Job 29 commit: USB connects, RS-232C has no port here.
+    ' Commit: USB connects, RS-232C has no port here.
     <Fact> Public Sub CommitMakesUsbControllerConnected()
         RunSta(Sub()
             Dim f As MainForm = Start()
@@ -387,7 +387,7 @@ Public Class DeviceTests
         End Sub)
     End Sub
 
-    ' Job 19 configure; Cancel rolls back a later controller too.
+    ' Configure; Cancel rolls back a later controller too.
     <Fact> Public Sub ConfigureCancelRollsBackTheController()
         RunSta(Sub()
             Dim f As MainForm = Start()
@@ -418,7 +418,7 @@ Public Class DeviceTests
         End Sub)
     End Sub
 
-    ' Job 20 delete a device.
+    ' Delete a device.
     <Fact> Public Sub DeleteClosesPortAndRenumbers()
         RunSta(Sub()
             Dim f As MainForm = Start()
@@ -441,7 +441,7 @@ Public Class DeviceTests
         End Sub)
     End Sub
 
-    ' Job 21 clear all devices (refused while the run list uses devices).
+    ' Clear all devices (refused while the run list uses devices).
     <Fact> Public Sub ClearRemovesEveryDevice()
         RunSta(Sub()
             Dim f As MainForm = Start()
@@ -466,7 +466,7 @@ Public Class DeviceTests
         End Sub)
     End Sub
 
-    ' Job 22 terminal: one per port, free again once closed.
+    ' Terminal: one per port, free again once closed.
     <Fact> Public Sub TerminalOpensOncePerPort()
         RunSta(Sub()
             Dim f As MainForm = Start()
@@ -492,7 +492,7 @@ Public Class DeviceTests
         End Sub)
     End Sub
 
-    ' Job 23 operate a stage.
+    ' Operate a stage.
     <Fact> Public Sub OperateOpensTheStageWindowOfItsType()
         RunSta(Sub()
             Dim f As MainForm = Start()

@@ -1,4 +1,4 @@
-' Tab 2 "Excel指示計測" (Excel-directed measurement, jobs 46-59) against the simulated devices and
+' Tab 2 "Excel指示計測" (Excel-directed measurement) against the simulated devices and
 ' the Excel stand-in; instruction books are written and result books read with ClosedXML.
 Imports System.Reflection
 Imports ClosedXML.Excel

@@ -1,4 +1,4 @@
-' Settings files (.sgs), device files (.sgv) and the operating environment dialog (jobs 10-14).
+' Settings files (.sgs), device files (.sgv) and the operating environment dialog.
 Imports System.Reflection
 Imports SYMERA
 

@@ -1,4 +1,4 @@
-' Tab 1 "プログラム指示計測" (program-directed measurement), jobs 35-45, against the simulated
+' Tab 1 "プログラム指示計測" (program-directed measurement), against the simulated
 ' devices: a USB controller (SHOT/MARK-202, ID1), a GPIB instrument (address 5) and a GPIB control
 ' unit (address 7), registered on tab 0 as the operator does.
 Imports SYMERA

@@ -1,4 +1,4 @@
-' The stage control windows and the device command layer (jobs 60-76), against the simulated
+' The stage control windows and the device command layer, against the simulated
 ' controllers. Each test sets its controller up through the main window's dialogs, on its own GPIB
 ' address.
 Imports System.Reflection

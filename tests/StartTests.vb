@@ -1,4 +1,4 @@
-' Start-up, licence, language, version and close (jobs 1, 2, 6-9, 16).
+' Start-up, licence, language, version and close.
 Imports SYMERA
 
 Public Class StartTests

@@ -1,4 +1,4 @@
-' Command-line switches (jobs 2, 3, 5): MainForm_Load reads them from the process's command line before
+' Command-line switches: MainForm_Load reads them from the process's command line before
 ' the licence check, so the test starts this assembly again with the switches; its Main runs
 ' MainForm_Load (the check refuses and the form closes) and prints what the switches set.
 Imports SYMERA
