@@ -80,9 +80,9 @@ Partial Friend Class MainForm
         Next
 
         For i = 1 To ListView1.Items.Count
-            If DeviceList.Dev_State(i) = 1 And DeviceList.Dev_IF(i) = 3 Then
+            If DeviceList.Dev_State(i) = DCOM.SET_OK And DeviceList.Dev_IF(i) = DIF.USB Then
                 USBobj(DeviceList.Dev_No(i)).SGIOClose()
-                Set_Comm_State(DeviceList.Dev_IF(i), DeviceList.Dev_No(i), 0)
+                Set_Comm_State(DeviceList.Dev_IF(i), DeviceList.Dev_No(i), C_COMM_CLOSE_STATE)
             End If
         Next
 

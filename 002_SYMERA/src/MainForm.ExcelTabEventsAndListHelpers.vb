@@ -132,7 +132,7 @@ Partial Friend Class MainForm
         Dim Shift As Short = eventArgs.KeyData \ &H10000
 
         Select Case KeyCode
-            Case 46, 8, 45 : KeyCode = 0 : eventArgs.SuppressKeyPress = True 'Del, BS, Ins
+            Case Keys.Delete, Keys.Back, Keys.Insert : eventArgs.SuppressKeyPress = True
         End Select
     End Sub
     Private Sub TxtInstFile_KeyPress(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.KeyPressEventArgs) Handles TxtInstFile.KeyPress

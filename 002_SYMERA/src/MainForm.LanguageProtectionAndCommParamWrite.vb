@@ -199,7 +199,6 @@ Partial Friend Class MainForm
 		Dim Shift As Short = eventArgs.KeyData \ &H10000
 		Select Case KeyCode
 			Case Keys.Delete, Keys.Back, Keys.Insert
-				KeyCode = 0
 				eventArgs.SuppressKeyPress = True
 		End Select
 	End Sub
