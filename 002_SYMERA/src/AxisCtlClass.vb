@@ -1764,9 +1764,9 @@ COMPLETION:
 
         level = ""
 
-        ' Types 12, 13, 14, 31, 32, 33, 34 and 62 to 70 skip the guard. For these types the wait loops call
-        ' StopStage while the outer command still holds Acc_Flg, so the guard would refuse the
-        ' stop. On exit the flag is cleared regardless of who set it.
+        ' Types 12, 13, 14, 31, 32, 33, 34 and 62 to 70 skip the guard. For these types the wait
+        ' loops call StopStage while the outer command still holds Acc_Flg, so the guard would
+        ' refuse the stop. On exit the flag is cleared regardless of who set it.
         If (MarkType <> 12) And (MarkType <> 13) And (MarkType <> 14) And
         (MarkType <> 33) And
         (MarkType <> 31) And

@@ -993,9 +993,9 @@ Module MeasureModule
                     Else
                         Ret = True
                     End If
-                    ' Red_Str takes the reply, cut at the delimiter when one is configured and found.
-                    ' After a failed read it keeps whatever an earlier reading in this call stored, or
-                    ' stays empty.
+                    ' Red_Str takes the reply, cut at the delimiter when one is configured and
+                    ' found. After a failed read it keeps whatever an earlier reading in this call
+                    ' stored, or stays empty.
                     If IF_IO.Delimiter <> "" Then
                         SepPos = InStr(1, IFwkstr, IF_IO.Delimiter)
                         If SepPos <> 0 Then
