@@ -253,8 +253,18 @@ Public Class DeviceTests
                     Click(c.OKButton)
                 End Sub)
                 Click(d.CommandSet)
+                ' OK refused for an unused operation axis, then Cancel, keeps the screen type.
+                OnOpen(Of DeviceControllerDialog)(Sub(c)
+                    c.FGridMS(3, 1).Value = Global.SYMERA.My.Resources.str565
+                    c._OptAxisCtlType_1.Checked = True
+                    Click(c.OKButton)
+                    Assert.Single(MsgTexts)
+                    Click(c.CancelButton_Renamed)
+                End Sub)
+                Click(d.CommandSet)
                 Click(d.OKButton)
             End Sub)
+            Assert.False(GraphicAxisCtl.AxisCtlType(1))
             Assert.Equal({2S, 1S, 0S}, {GraphicAxisCtl.Axis(1, 0), GraphicAxisCtl.Axis(1, 1), GraphicAxisCtl.Axis(1, 2)})
             Assert.Equal(20S, GraphicAxisCtl.MemoryNum(1))
         End Sub)

@@ -316,17 +316,6 @@ Partial Friend Class DeviceControllerDialog
 		Interval = CShort(TextInterval.Text)
 		
 		
-		'軸系
-		If _OptAxisCtlType_0.Checked = True Then
-			' AxisCtlType and Item are always set to the same value.
-			GraphicAxisCtl.AxisCtlType(EnvNum) = False
-			GraphicAxisCtl.Item(EnvNum) = False
-		Else
-			GraphicAxisCtl.AxisCtlType(EnvNum) = True
-			GraphicAxisCtl.Item(EnvNum) = True
-		End If
-		
-		
 		' Index 0 means all data is recorded. Any other index, including -1 when nothing is
 		' selected, records valid data only.
 		If CmbHokan.SelectedIndex = 0 Then
@@ -337,8 +326,8 @@ Partial Friend Class DeviceControllerDialog
 			Hokan = False
 		End If
 		
-		' When this check fails, the interval, axis control type and recording mode above are
-		' already stored. The dialog stays open and d_Answer stays False.
+		' When this check fails, the dialog stays open and d_Answer stays False. The screen type is
+		' shared with the other windows, so it is stored only once the check passes.
 		If CheckGraphicAxis() = False Then
 			' When Langage is True the Japanese message is shown, otherwise the English one.
 			If Langage = True Then
@@ -347,6 +336,15 @@ Partial Friend Class DeviceControllerDialog
 				MsgBox("The axis specified 'not use' is specified as the operation axis by graphic axis control settings. Please check.", MsgBoxStyle.Critical + MsgBoxStyle.OKOnly, My.Application.Info.Title)
 			End If
 		Else
+			'軸系
+			If _OptAxisCtlType_0.Checked = True Then
+				' AxisCtlType and Item are always set to the same value.
+				GraphicAxisCtl.AxisCtlType(EnvNum) = False
+				GraphicAxisCtl.Item(EnvNum) = False
+			Else
+				GraphicAxisCtl.AxisCtlType(EnvNum) = True
+				GraphicAxisCtl.Item(EnvNum) = True
+			End If
 			d_Answer = True
 			Me.Close()
 		End If
